@@ -1,0 +1,189 @@
+Partial Class frmPosition
+#Region "Windows 窗体设计器生成的代码 "
+
+	'窗体重写 Dispose 以清理组件列表。
+	Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+
+	'Windows 窗体设计器所必需的
+	Private components As System.ComponentModel.IContainer
+	Friend WithEvents Label1 As System.Windows.Forms.Label
+	Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+	'注意: 以下过程是 Windows 窗体设计器所必需的
+	'可以使用 Windows 窗体设计器修改它。
+	'不要使用代码编辑器修改该过程。
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmPosition))
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtPosition = New System.Windows.Forms.TextBox
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.lstPosition = New System.Windows.Forms.ListBox
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.btnDelete = New System.Windows.Forms.Button
+        Me.btnModify = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.btnDown = New System.Windows.Forms.Button
+        Me.btnUp = New System.Windows.Forms.Button
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(14, 14)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(63, 16)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "职位名称"
+        '
+        'txtPosition
+        '
+        Me.txtPosition.Location = New System.Drawing.Point(75, 10)
+        Me.txtPosition.Name = "txtPosition"
+        Me.txtPosition.Size = New System.Drawing.Size(121, 21)
+        Me.txtPosition.TabIndex = 1
+        Me.txtPosition.Text = ""
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.lstPosition)
+        Me.GroupBox1.Location = New System.Drawing.Point(16, 38)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(181, 220)
+        Me.GroupBox1.TabIndex = 2
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "所有职位"
+        '
+        'lstPosition
+        '
+        Me.lstPosition.ItemHeight = 12
+        Me.lstPosition.Location = New System.Drawing.Point(13, 21)
+        Me.lstPosition.Name = "lstPosition"
+        Me.lstPosition.Size = New System.Drawing.Size(154, 184)
+        Me.lstPosition.TabIndex = 2
+        '
+        'btnAdd
+        '
+        Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAdd.ImageIndex = 3
+        Me.btnAdd.ImageList = Me.ImageList1
+        Me.btnAdd.Location = New System.Drawing.Point(208, 70)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(59, 27)
+        Me.btnAdd.TabIndex = 3
+        Me.btnAdd.Text = "添加"
+        Me.btnAdd.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ImageSize = New System.Drawing.Size(16, 16)
+        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        '
+        'btnDelete
+        '
+        Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnDelete.ImageIndex = 1
+        Me.btnDelete.ImageList = Me.ImageList1
+        Me.btnDelete.Location = New System.Drawing.Point(208, 102)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(59, 27)
+        Me.btnDelete.TabIndex = 4
+        Me.btnDelete.Text = "删除"
+        Me.btnDelete.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnModify
+        '
+        Me.btnModify.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnModify.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnModify.ImageIndex = 2
+        Me.btnModify.ImageList = Me.ImageList1
+        Me.btnModify.Location = New System.Drawing.Point(208, 134)
+        Me.btnModify.Name = "btnModify"
+        Me.btnModify.Size = New System.Drawing.Size(59, 27)
+        Me.btnModify.TabIndex = 5
+        Me.btnModify.Text = "修改"
+        Me.btnModify.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnExit
+        '
+        Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnExit.ImageIndex = 0
+        Me.btnExit.ImageList = Me.ImageList1
+        Me.btnExit.Location = New System.Drawing.Point(208, 230)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(59, 27)
+        Me.btnExit.TabIndex = 8
+        Me.btnExit.Text = " 退出"
+        Me.btnExit.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnDown
+        '
+        Me.btnDown.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnDown.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnDown.ImageIndex = 4
+        Me.btnDown.ImageList = Me.ImageList1
+        Me.btnDown.Location = New System.Drawing.Point(208, 198)
+        Me.btnDown.Name = "btnDown"
+        Me.btnDown.Size = New System.Drawing.Size(59, 27)
+        Me.btnDown.TabIndex = 7
+        Me.btnDown.Text = "下移"
+        Me.btnDown.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'btnUp
+        '
+        Me.btnUp.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnUp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnUp.ImageIndex = 5
+        Me.btnUp.ImageList = Me.ImageList1
+        Me.btnUp.Location = New System.Drawing.Point(208, 166)
+        Me.btnUp.Name = "btnUp"
+        Me.btnUp.Size = New System.Drawing.Size(59, 27)
+        Me.btnUp.TabIndex = 6
+        Me.btnUp.Text = "上移"
+        Me.btnUp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'frmPosition
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
+        Me.ClientSize = New System.Drawing.Size(280, 276)
+        Me.Controls.Add(Me.btnDown)
+        Me.Controls.Add(Me.btnUp)
+        Me.Controls.Add(Me.btnExit)
+        Me.Controls.Add(Me.btnModify)
+        Me.Controls.Add(Me.btnDelete)
+        Me.Controls.Add(Me.btnAdd)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.txtPosition)
+        Me.Controls.Add(Me.Label1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmPosition"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "职位设置"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+#End Region
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lstPosition As System.Windows.Forms.ListBox
+    Friend WithEvents txtPosition As System.Windows.Forms.TextBox
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnDown As System.Windows.Forms.Button
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents btnUp As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+End Class

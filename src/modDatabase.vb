@@ -1,0 +1,38 @@
+Option Strict On
+
+Imports System.Data.OleDb
+
+Module modDatabase
+    Public jetConn As New OleDbConnection
+    Public connStr As String '定义与数据库连接的一个字符串
+    Public conn As IDbConnection '定义一个数据库连接对象
+    Public strDatabasePassword As String = "CHANGE_ME_DB_PASSWORD"
+
+    Public Function CreateCommand(ByVal query As String) As IDbCommand
+        ' Commands are bound to jetConn and need CreateDataConnection to have opened it first.
+        On Error Resume Next
+        Return New OleDbCommand(query, jetConn)
+    End Function
+
+    Public Function CreateAdapter(ByVal query As String) As IDbDataAdapter
+        On Error Resume Next
+        Dim adpt As New OleDbDataAdapter(query, jetConn)
+        Return adpt
+    End Function
+
+    Public Sub CreateDataConnection()
+        On Error Resume Next
+        ' conn and jetConn are one object, so CloseDatabase closes the connection used by
+        ' CreateCommand and CreateAdapter, and this reopens it.
+        conn = jetConn
+        conn.ConnectionString = connStr
+        conn.Open()
+    End Sub
+
+    Public Sub CloseDatabase()
+        On Error Resume Next
+        conn.Close()
+        conn = Nothing
+    End Sub
+
+End Module
