@@ -1,6 +1,6 @@
 Option Strict On
 
-Imports System.Data.OleDb
+Imports JetOleDb
 
 Module modDatabase
     Public jetConn As New OleDbConnection

@@ -72,7 +72,7 @@ Module modPublic
         TryTimes = 5
     End Enum
 
-    Private Sub AddParameter(ByVal cmd As IDbCommand, ByVal value As Object)
+    Friend Sub AddParameter(ByVal cmd As IDbCommand, ByVal value As Object)
         Dim param As IDbDataParameter = cmd.CreateParameter()
         ' A Nothing value is sent as an empty string, so fields never set on curEmployee are
         ' stored as "" rather than NULL.
