@@ -19,10 +19,11 @@ Partial Public Class frmAgeStat
     Private Sub frmAgeStat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         strAgeClass = getSystemParam(SystemParameter.AgeClass)
-        ' A stored list that does not parse is replaced by the default and written back.
+        ' A stored list that does not parse is replaced by the default, written back and parsed.
         If Not ParseAgeClass() Then '可能未初始化过
             strAgeClass = "30,35,40,45,50,55,60"
             setSystemParam(SystemParameter.AgeClass, strAgeClass)
+            ParseAgeClass()
         End If
         txtAge.Text = strAgeClass
         DrawAgePie()

@@ -219,6 +219,8 @@ Public Class frmTrainingList
             iColumn = 0
             For Each d In dataset.Tables("Table").Columns
                 iColumn = iColumn + 1
+                ' Column 8 is left for the participants, so the remark lands in column 9 under 备注.
+                If iColumn = 8 Then iColumn = 9
                 oExcel.Cells(iRow, iColumn) = r(d.ColumnName)
             Next
             formProgress.UpdateProgress()

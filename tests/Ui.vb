@@ -1,0 +1,122 @@
+Imports System.Collections.Concurrent
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Linq
+Imports System.Threading
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Test helpers: every test runs its work on one UI thread (the program's forms are module
+''' globals), message boxes are answered and their texts kept, scripted steps run inside modal
+''' loops, and each test gets a fresh database made from NORROLIA.sql beside the test host.
+''' </summary>
+Public Module Ui
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private uiThread As Thread
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Steps As New Queue(Of Action)
+
+    ' Runs the action on the UI thread with a fresh database and no forms left open.
+    Public Sub Run(ByVal action As Action)
+        SyncLock work
+            If uiThread Is Nothing Then
+                uiThread = New Thread(AddressOf Pump) With {.IsBackground = True}
+                uiThread.SetApartmentState(ApartmentState.STA)
+                uiThread.Start()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEventSlim()
+        work.Add(Sub()
+                     Try
+                         Reset()
+                         action()
+                     Catch ex As Exception
+                         failure = ex
+                     End Try
+                     done.Set()
+                 End Sub)
+        If Not done.Wait(60000) Then Throw New TimeoutException("the UI thread did not finish")
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private invoker As Control
+
+    Private Sub Pump()
+        invoker = New Control()
+        invoker.CreateControl()
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 30}
+        AddHandler timer.Tick, AddressOf Tick
+        timer.Start()
+        For Each action As Action In work.GetConsumingEnumerable()
+            action()
+        Next
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                Return
+            End If
+        Next
+        ' A step may open a modal window; it runs outside this handler so the timer goes on.
+        If Steps.Count > 0 Then invoker.BeginInvoke(Steps.Dequeue())
+    End Sub
+
+    ' Lets the forms handle what is waiting (loads, paints, message boxes) for a moment.
+    Public Sub Wait(Optional ByVal milliseconds As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(milliseconds)
+        Do While Now < until OrElse Steps.Count > 0
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Sub Reset()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Messages.Clear()
+        Answers.Clear()
+        Steps.Clear()
+        CloseDatabase()
+        Dim file As String = Path.Combine(Application.StartupPath, "NORROLIA.mdb")
+        If System.IO.File.Exists(file) Then System.IO.File.Delete(file)
+        Using connection As New SqliteConnection("Data Source=" & file)
+            connection.Open()
+            Using command As SqliteCommand = connection.CreateCommand()
+                command.CommandText = System.IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NORROLIA.sql"))
+                command.ExecuteNonQuery()
+            End Using
+        End Using
+        ' Opened as frmLogin opens it.
+        connStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file & ";Jet OLEDB:Database Password=" & strDatabasePassword
+        CreateDataConnection()
+    End Sub
+
+    ' Runs SQL straight against the test's database, to put rows in or read them back.
+    Public Function Sql(ByVal text As String) As DataTable
+        Dim table As New DataTable()
+        Using connection As New SqliteConnection("Data Source=" & Path.Combine(Application.StartupPath, "NORROLIA.mdb"))
+            connection.Open()
+            Using command As SqliteCommand = connection.CreateCommand()
+                command.CommandText = text
+                table.Load(command.ExecuteReader())
+            End Using
+        End Using
+        Return table
+    End Function
+
+    ' The rows of the sheet the last export wrote (BookN.txt with the highest N).
+    Public Function LastBook() As String()()
+        Dim books = Directory.GetFiles(Directory.GetCurrentDirectory(), "Book*.txt").OrderBy(Function(f) CInt(Path.GetFileNameWithoutExtension(f).Substring(4)))
+        Return System.IO.File.ReadAllLines(books.Last()).Select(Function(l) l.Split(ControlChars.Tab)).ToArray()
+    End Function
+
+    Public Function FindControl(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+End Module
