@@ -67,7 +67,6 @@ Partial Class frmAgeStat
         Me.btnModify.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnModify.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnModify.ImageIndex = 2
-        Me.btnModify.ImageList = Me.ImageList1
         Me.btnModify.Location = New System.Drawing.Point(397, 10)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(61, 26)
@@ -86,7 +85,6 @@ Partial Class frmAgeStat
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 0
-        Me.btnExport.ImageList = Me.ImageList1
         Me.btnExport.Location = New System.Drawing.Point(306, 334)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(81, 27)
@@ -99,7 +97,6 @@ Partial Class frmAgeStat
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList1
         Me.btnExit.Location = New System.Drawing.Point(394, 334)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(64, 27)

@@ -159,7 +159,6 @@ Partial Class frmDemission
         Me.btnExit.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(331, 171)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(63, 28)
@@ -178,7 +177,6 @@ Partial Class frmDemission
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnSave.ImageIndex = 0
-        Me.btnSave.ImageList = Me.ImageList
         Me.btnSave.Location = New System.Drawing.Point(261, 171)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(63, 28)

@@ -76,7 +76,6 @@ Partial Class frmDemissionList
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 3
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(609, 466)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(61, 28)
@@ -95,7 +94,6 @@ Partial Class frmDemissionList
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 1
-        Me.btnAdd.ImageList = Me.ImageList
         Me.btnAdd.Location = New System.Drawing.Point(405, 466)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(61, 28)
@@ -108,7 +106,6 @@ Partial Class frmDemissionList
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 5
-        Me.btnDelete.ImageList = Me.ImageList
         Me.btnDelete.Location = New System.Drawing.Point(473, 466)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(61, 28)
@@ -121,7 +118,6 @@ Partial Class frmDemissionList
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 0
-        Me.btnExport.ImageList = Me.ImageList
         Me.btnExport.Location = New System.Drawing.Point(541, 466)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(61, 28)
@@ -147,7 +143,6 @@ Partial Class frmDemissionList
         Me.btnAll.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAll.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAll.ImageIndex = 6
-        Me.btnAll.ImageList = Me.ImageList
         Me.btnAll.Location = New System.Drawing.Point(454, 19)
         Me.btnAll.Name = "btnAll"
         Me.btnAll.Size = New System.Drawing.Size(82, 23)
@@ -169,7 +164,6 @@ Partial Class frmDemissionList
         Me.btnQuery.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnQuery.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnQuery.ImageIndex = 4
-        Me.btnQuery.ImageList = Me.ImageList
         Me.btnQuery.Location = New System.Drawing.Point(369, 19)
         Me.btnQuery.Name = "btnQuery"
         Me.btnQuery.Size = New System.Drawing.Size(80, 23)

@@ -84,7 +84,6 @@ Partial Class frmDepartment
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 3
-        Me.btnAdd.ImageList = Me.ImageList
         Me.btnAdd.Location = New System.Drawing.Point(212, 72)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(59, 26)
@@ -103,7 +102,6 @@ Partial Class frmDepartment
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 2
-        Me.btnDelete.ImageList = Me.ImageList
         Me.btnDelete.Location = New System.Drawing.Point(212, 104)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(59, 26)
@@ -116,7 +114,6 @@ Partial Class frmDepartment
         Me.btnModify.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnModify.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnModify.ImageIndex = 1
-        Me.btnModify.ImageList = Me.ImageList
         Me.btnModify.Location = New System.Drawing.Point(212, 136)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(59, 26)
@@ -129,7 +126,6 @@ Partial Class frmDepartment
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(212, 232)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(59, 26)
@@ -142,7 +138,6 @@ Partial Class frmDepartment
         Me.btnDown.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDown.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDown.ImageIndex = 5
-        Me.btnDown.ImageList = Me.ImageList
         Me.btnDown.Location = New System.Drawing.Point(212, 200)
         Me.btnDown.Name = "btnDown"
         Me.btnDown.Size = New System.Drawing.Size(59, 26)
@@ -155,7 +150,6 @@ Partial Class frmDepartment
         Me.btnUp.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnUp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnUp.ImageIndex = 4
-        Me.btnUp.ImageList = Me.ImageList
         Me.btnUp.Location = New System.Drawing.Point(212, 168)
         Me.btnUp.Name = "btnUp"
         Me.btnUp.Size = New System.Drawing.Size(59, 26)

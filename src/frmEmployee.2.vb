@@ -439,7 +439,6 @@ Partial Public Class frmEmployee
         Me.btnPhoto.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnPhoto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnPhoto.ImageIndex = 0
-        Me.btnPhoto.ImageList = Me.ImageList2
         Me.btnPhoto.Location = New System.Drawing.Point(555, 152)
         Me.btnPhoto.Name = "btnPhoto"
         Me.btnPhoto.Size = New System.Drawing.Size(97, 27)
@@ -1373,7 +1372,6 @@ Partial Public Class frmEmployee
         Me.btnNext.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnNext.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnNext.ImageIndex = 2
-        Me.btnNext.ImageList = Me.ImageList
         Me.btnNext.Location = New System.Drawing.Point(364, 520)
         Me.btnNext.Name = "btnNext"
         Me.btnNext.Size = New System.Drawing.Size(76, 38)
@@ -1386,7 +1384,6 @@ Partial Public Class frmEmployee
         Me.btnPrevious.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnPrevious.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnPrevious.ImageIndex = 3
-        Me.btnPrevious.ImageList = Me.ImageList
         Me.btnPrevious.Location = New System.Drawing.Point(284, 520)
         Me.btnPrevious.Name = "btnPrevious"
         Me.btnPrevious.Size = New System.Drawing.Size(76, 38)
@@ -1399,7 +1396,6 @@ Partial Public Class frmEmployee
         Me.btnLast.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnLast.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnLast.ImageIndex = 5
-        Me.btnLast.ImageList = Me.ImageList
         Me.btnLast.Location = New System.Drawing.Point(444, 520)
         Me.btnLast.Name = "btnLast"
         Me.btnLast.Size = New System.Drawing.Size(76, 38)
@@ -1412,7 +1408,6 @@ Partial Public Class frmEmployee
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnSave.ImageIndex = 0
-        Me.btnSave.ImageList = Me.ImageList
         Me.btnSave.Location = New System.Drawing.Point(524, 520)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(76, 38)
@@ -1425,7 +1420,6 @@ Partial Public Class frmEmployee
         Me.btnFirst.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnFirst.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnFirst.ImageIndex = 4
-        Me.btnFirst.ImageList = Me.ImageList
         Me.btnFirst.Location = New System.Drawing.Point(204, 520)
         Me.btnFirst.Name = "btnFirst"
         Me.btnFirst.Size = New System.Drawing.Size(76, 38)
@@ -1438,7 +1432,6 @@ Partial Public Class frmEmployee
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(604, 520)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(76, 38)

@@ -449,7 +449,6 @@ Partial Class frmEmployeeExportExcel
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 0
-        Me.btnExport.ImageList = Me.ImageList
         Me.btnExport.Location = New System.Drawing.Point(185, 332)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(64, 28)
@@ -468,7 +467,6 @@ Partial Class frmEmployeeExportExcel
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(255, 332)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(64, 28)
@@ -481,7 +479,6 @@ Partial Class frmEmployeeExportExcel
         Me.btnAll.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAll.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAll.ImageIndex = 2
-        Me.btnAll.ImageList = Me.ImageList
         Me.btnAll.Location = New System.Drawing.Point(115, 332)
         Me.btnAll.Name = "btnAll"
         Me.btnAll.Size = New System.Drawing.Size(64, 28)

@@ -241,7 +241,6 @@ Partial Class frmEmployeeTransfer
         Me.btnExit.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(356, 207)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(64, 26)
@@ -260,7 +259,6 @@ Partial Class frmEmployeeTransfer
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnSave.ImageIndex = 1
-        Me.btnSave.ImageList = Me.ImageList
         Me.btnSave.Location = New System.Drawing.Point(288, 207)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(64, 26)

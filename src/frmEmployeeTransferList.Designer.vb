@@ -75,7 +75,6 @@
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(706, 501)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(59, 26)
@@ -94,7 +93,6 @@
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 2
-        Me.btnAdd.ImageList = Me.ImageList
         Me.btnAdd.Location = New System.Drawing.Point(514, 501)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(59, 26)
@@ -107,7 +105,6 @@
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 4
-        Me.btnDelete.ImageList = Me.ImageList
         Me.btnDelete.Location = New System.Drawing.Point(578, 501)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(59, 26)
@@ -120,7 +117,6 @@
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 0
-        Me.btnExport.ImageList = Me.ImageList
         Me.btnExport.Location = New System.Drawing.Point(642, 501)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(59, 26)
@@ -146,7 +142,6 @@
         Me.btnAll.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAll.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAll.ImageIndex = 5
-        Me.btnAll.ImageList = Me.ImageList
         Me.btnAll.Location = New System.Drawing.Point(438, 19)
         Me.btnAll.Name = "btnAll"
         Me.btnAll.Size = New System.Drawing.Size(82, 22)
@@ -169,7 +164,6 @@
         Me.btnQuery.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnQuery.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnQuery.ImageIndex = 3
-        Me.btnQuery.ImageList = Me.ImageList
         Me.btnQuery.Location = New System.Drawing.Point(354, 19)
         Me.btnQuery.Name = "btnQuery"
         Me.btnQuery.Size = New System.Drawing.Size(80, 22)

@@ -68,7 +68,6 @@ Partial Class frmJoinYears
         Me.btnModify.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnModify.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnModify.ImageIndex = 2
-        Me.btnModify.ImageList = Me.ImageList
         Me.btnModify.Location = New System.Drawing.Point(414, 5)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(65, 27)
@@ -87,7 +86,6 @@ Partial Class frmJoinYears
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 1
-        Me.btnExport.ImageList = Me.ImageList
         Me.btnExport.Location = New System.Drawing.Point(324, 362)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(82, 28)
@@ -100,7 +98,6 @@ Partial Class frmJoinYears
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(411, 362)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(68, 28)

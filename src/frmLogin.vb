@@ -1,6 +1,6 @@
 ''' <summary>
 ''' 启动窗体：打开数据库，检查注册与试用次数，验证用户后显示主窗口。
-''' 主窗口关闭后本窗体也关闭，程序随之结束。
+''' 本对话框隐藏着等到主窗口关闭，程序随之结束。
 ''' </summary>
 Public Class frmLogin
     Inherits System.Windows.Forms.Form
@@ -26,8 +26,9 @@ Public Class frmLogin
             Else
                 MsgBox("试用次数已用完，请注册后使用!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "提示")
                 formSoftwareRegister.ShowDialog()
+                '未注册则关闭登录窗体，程序随之结束
                 If Not blnRegister Then
-                    Me.Close()
+                    Me.DialogResult = DialogResult.Cancel
                 End If
             End If
         End If
@@ -56,8 +57,13 @@ Public Class frmLogin
         End If
         strCurUserName = txtUserName.Text
         Me.Hide()
-        formMain.ShowDialog()
-        Me.Close()
+        AddHandler formMain.FormClosed, AddressOf formMain_FormClosed
+        formMain.Show()
+    End Sub
+
+    '主窗口关闭时结束本对话框，程序随之结束
+    Private Sub formMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

@@ -74,7 +74,6 @@ Partial Class frmPosition
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 3
-        Me.btnAdd.ImageList = Me.ImageList1
         Me.btnAdd.Location = New System.Drawing.Point(208, 70)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(59, 27)
@@ -93,7 +92,6 @@ Partial Class frmPosition
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 1
-        Me.btnDelete.ImageList = Me.ImageList1
         Me.btnDelete.Location = New System.Drawing.Point(208, 102)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(59, 27)
@@ -106,7 +104,6 @@ Partial Class frmPosition
         Me.btnModify.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnModify.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnModify.ImageIndex = 2
-        Me.btnModify.ImageList = Me.ImageList1
         Me.btnModify.Location = New System.Drawing.Point(208, 134)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(59, 27)
@@ -119,7 +116,6 @@ Partial Class frmPosition
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList1
         Me.btnExit.Location = New System.Drawing.Point(208, 230)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(59, 27)
@@ -132,7 +128,6 @@ Partial Class frmPosition
         Me.btnDown.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDown.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDown.ImageIndex = 4
-        Me.btnDown.ImageList = Me.ImageList1
         Me.btnDown.Location = New System.Drawing.Point(208, 198)
         Me.btnDown.Name = "btnDown"
         Me.btnDown.Size = New System.Drawing.Size(59, 27)
@@ -145,7 +140,6 @@ Partial Class frmPosition
         Me.btnUp.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnUp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnUp.ImageIndex = 5
-        Me.btnUp.ImageList = Me.ImageList1
         Me.btnUp.Location = New System.Drawing.Point(208, 166)
         Me.btnUp.Name = "btnUp"
         Me.btnUp.Size = New System.Drawing.Size(59, 27)

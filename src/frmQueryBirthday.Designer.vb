@@ -92,7 +92,6 @@ Partial Class frmQueryBirthday
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList1
         Me.btnExit.Location = New System.Drawing.Point(267, 117)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(61, 26)
@@ -111,7 +110,6 @@ Partial Class frmQueryBirthday
         Me.btnQuery.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnQuery.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnQuery.ImageIndex = 0
-        Me.btnQuery.ImageList = Me.ImageList1
         Me.btnQuery.Location = New System.Drawing.Point(201, 117)
         Me.btnQuery.Name = "btnQuery"
         Me.btnQuery.Size = New System.Drawing.Size(61, 26)

@@ -111,7 +111,6 @@ Partial Class frmQueryContract
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList1
         Me.btnExit.Location = New System.Drawing.Point(369, 144)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(63, 26)
@@ -130,7 +129,6 @@ Partial Class frmQueryContract
         Me.btnQuery.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnQuery.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnQuery.ImageIndex = 0
-        Me.btnQuery.ImageList = Me.ImageList1
         Me.btnQuery.Location = New System.Drawing.Point(303, 144)
         Me.btnQuery.Name = "btnQuery"
         Me.btnQuery.Size = New System.Drawing.Size(63, 26)

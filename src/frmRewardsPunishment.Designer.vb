@@ -61,7 +61,6 @@ Partial Class frmRewardsPunishment
         Me.btnExit.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(315, 200)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(68, 28)
@@ -80,7 +79,6 @@ Partial Class frmRewardsPunishment
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnSave.ImageIndex = 1
-        Me.btnSave.ImageList = Me.ImageList
         Me.btnSave.Location = New System.Drawing.Point(240, 200)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(68, 28)

@@ -78,7 +78,6 @@ Partial Class frmRewardsPunishmentList
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 3
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(685, 509)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(58, 27)
@@ -97,7 +96,6 @@ Partial Class frmRewardsPunishmentList
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 2
-        Me.btnAdd.ImageList = Me.ImageList
         Me.btnAdd.Location = New System.Drawing.Point(499, 509)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(58, 27)
@@ -110,7 +108,6 @@ Partial Class frmRewardsPunishmentList
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 0
-        Me.btnDelete.ImageList = Me.ImageList
         Me.btnDelete.Location = New System.Drawing.Point(561, 509)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(58, 27)
@@ -123,7 +120,6 @@ Partial Class frmRewardsPunishmentList
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 1
-        Me.btnExport.ImageList = Me.ImageList
         Me.btnExport.Location = New System.Drawing.Point(623, 509)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(58, 27)
@@ -149,7 +145,6 @@ Partial Class frmRewardsPunishmentList
         Me.btnAll.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAll.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAll.ImageIndex = 5
-        Me.btnAll.ImageList = Me.ImageList
         Me.btnAll.Location = New System.Drawing.Point(391, 18)
         Me.btnAll.Name = "btnAll"
         Me.btnAll.Size = New System.Drawing.Size(80, 22)
@@ -171,7 +166,6 @@ Partial Class frmRewardsPunishmentList
         Me.btnQuery.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnQuery.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnQuery.ImageIndex = 4
-        Me.btnQuery.ImageList = Me.ImageList
         Me.btnQuery.Location = New System.Drawing.Point(310, 18)
         Me.btnQuery.Name = "btnQuery"
         Me.btnQuery.Size = New System.Drawing.Size(77, 22)

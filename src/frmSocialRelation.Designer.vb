@@ -62,7 +62,6 @@ Partial Class frmSocialRelation
 		Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Popup
 		Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
 		Me.btnSave.ImageIndex = 0
-		Me.btnSave.ImageList = Me.ImageList
 		Me.btnSave.Location = New System.Drawing.Point(247, 199)
 		Me.btnSave.Name = "btnSave"
 		Me.btnSave.Size = New System.Drawing.Size(65, 26)
@@ -81,7 +80,6 @@ Partial Class frmSocialRelation
 		Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
 		Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
 		Me.btnExit.ImageIndex = 1
-		Me.btnExit.ImageList = Me.ImageList
 		Me.btnExit.Location = New System.Drawing.Point(317, 199)
 		Me.btnExit.Name = "btnExit"
 		Me.btnExit.Size = New System.Drawing.Size(65, 26)

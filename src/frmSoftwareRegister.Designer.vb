@@ -60,7 +60,6 @@ Partial Class frmSoftwareRegister
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(369, 392)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(70, 28)
@@ -82,7 +81,6 @@ Partial Class frmSoftwareRegister
         Me.btnReg.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnReg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnReg.ImageIndex = 1
-        Me.btnReg.ImageList = Me.ImageList
         Me.btnReg.Location = New System.Drawing.Point(294, 392)
         Me.btnReg.Name = "btnReg"
         Me.btnReg.Size = New System.Drawing.Size(70, 28)

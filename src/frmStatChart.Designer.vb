@@ -52,7 +52,6 @@ Partial Class frmStatChart
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList1
         Me.btnExit.Location = New System.Drawing.Point(409, 350)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(72, 26)
@@ -71,7 +70,6 @@ Partial Class frmStatChart
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 0
-        Me.btnExport.ImageList = Me.ImageList1
         Me.btnExport.Location = New System.Drawing.Point(321, 350)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(82, 26)

@@ -83,7 +83,6 @@ Partial Class frmTitle
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 2
-        Me.btnAdd.ImageList = Me.ImageList1
         Me.btnAdd.Location = New System.Drawing.Point(216, 66)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(58, 27)
@@ -102,7 +101,6 @@ Partial Class frmTitle
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 3
-        Me.btnDelete.ImageList = Me.ImageList1
         Me.btnDelete.Location = New System.Drawing.Point(216, 97)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(58, 27)
@@ -115,7 +113,6 @@ Partial Class frmTitle
         Me.btnModify.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnModify.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnModify.ImageIndex = 1
-        Me.btnModify.ImageList = Me.ImageList1
         Me.btnModify.Location = New System.Drawing.Point(216, 128)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(58, 27)
@@ -128,7 +125,6 @@ Partial Class frmTitle
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList1
         Me.btnExit.Location = New System.Drawing.Point(216, 221)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(58, 27)
@@ -141,7 +137,6 @@ Partial Class frmTitle
         Me.btnDown.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnDown.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDown.ImageIndex = 4
-        Me.btnDown.ImageList = Me.ImageList1
         Me.btnDown.Location = New System.Drawing.Point(216, 190)
         Me.btnDown.Name = "btnDown"
         Me.btnDown.Size = New System.Drawing.Size(58, 27)
@@ -154,7 +149,6 @@ Partial Class frmTitle
         Me.btnUp.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.btnUp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnUp.ImageIndex = 5
-        Me.btnUp.ImageList = Me.ImageList1
         Me.btnUp.Location = New System.Drawing.Point(216, 159)
         Me.btnUp.Name = "btnUp"
         Me.btnUp.Size = New System.Drawing.Size(58, 27)

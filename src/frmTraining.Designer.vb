@@ -78,7 +78,6 @@ Partial Public Class frmTraining
         Me.btnAddTrainee.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAddTrainee.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAddTrainee.ImageIndex = 0
-        Me.btnAddTrainee.ImageList = Me.ImageList
         Me.btnAddTrainee.Location = New System.Drawing.Point(157, 411)
         Me.btnAddTrainee.Name = "btnAddTrainee"
         Me.btnAddTrainee.Size = New System.Drawing.Size(114, 28)
@@ -97,7 +96,6 @@ Partial Public Class frmTraining
         Me.btnDeleteTrainee.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDeleteTrainee.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDeleteTrainee.ImageIndex = 3
-        Me.btnDeleteTrainee.ImageList = Me.ImageList
         Me.btnDeleteTrainee.Location = New System.Drawing.Point(276, 411)
         Me.btnDeleteTrainee.Name = "btnDeleteTrainee"
         Me.btnDeleteTrainee.Size = New System.Drawing.Size(113, 28)
@@ -111,7 +109,6 @@ Partial Public Class frmTraining
         Me.btnExit.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 2
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(460, 411)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(61, 28)
@@ -124,7 +121,6 @@ Partial Public Class frmTraining
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnSave.ImageIndex = 1
-        Me.btnSave.ImageList = Me.ImageList
         Me.btnSave.Location = New System.Drawing.Point(394, 411)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(61, 28)

@@ -78,7 +78,6 @@ Partial Class frmTrainingList
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 1
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(730, 508)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(59, 27)
@@ -97,7 +96,6 @@ Partial Class frmTrainingList
         Me.btnAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAdd.ImageIndex = 3
-        Me.btnAdd.ImageList = Me.ImageList
         Me.btnAdd.Location = New System.Drawing.Point(541, 508)
         Me.btnAdd.Name = "btnAdd"
         Me.btnAdd.Size = New System.Drawing.Size(59, 27)
@@ -110,7 +108,6 @@ Partial Class frmTrainingList
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 2
-        Me.btnDelete.ImageList = Me.ImageList
         Me.btnDelete.Location = New System.Drawing.Point(604, 508)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(59, 27)
@@ -123,7 +120,6 @@ Partial Class frmTrainingList
         Me.btnExport.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExport.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExport.ImageIndex = 4
-        Me.btnExport.ImageList = Me.ImageList
         Me.btnExport.Location = New System.Drawing.Point(667, 508)
         Me.btnExport.Name = "btnExport"
         Me.btnExport.Size = New System.Drawing.Size(59, 27)
@@ -149,7 +145,6 @@ Partial Class frmTrainingList
         Me.btnAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAll.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAll.ImageIndex = 5
-        Me.btnAll.ImageList = Me.ImageList
         Me.btnAll.Location = New System.Drawing.Point(459, 20)
         Me.btnAll.Name = "btnAll"
         Me.btnAll.Size = New System.Drawing.Size(83, 22)
@@ -171,7 +166,6 @@ Partial Class frmTrainingList
         Me.btnQuery.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnQuery.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnQuery.ImageIndex = 0
-        Me.btnQuery.ImageList = Me.ImageList
         Me.btnQuery.Location = New System.Drawing.Point(374, 20)
         Me.btnQuery.Name = "btnQuery"
         Me.btnQuery.Size = New System.Drawing.Size(80, 22)

@@ -63,7 +63,6 @@ Partial Class frmUser
         Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnExit.ImageIndex = 0
-        Me.btnExit.ImageList = Me.ImageList
         Me.btnExit.Location = New System.Drawing.Point(243, 46)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.Size = New System.Drawing.Size(59, 26)
@@ -89,7 +88,6 @@ Partial Class frmUser
         Me.btnDeletePWD.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDeletePWD.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDeletePWD.ImageIndex = 1
-        Me.btnDeletePWD.ImageList = Me.ImageList
         Me.btnDeletePWD.Location = New System.Drawing.Point(98, 46)
         Me.btnDeletePWD.Name = "btnDeletePWD"
         Me.btnDeletePWD.Size = New System.Drawing.Size(82, 26)
@@ -102,7 +100,6 @@ Partial Class frmUser
         Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 3
-        Me.btnDelete.ImageList = Me.ImageList
         Me.btnDelete.Location = New System.Drawing.Point(182, 46)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(59, 26)
@@ -115,7 +112,6 @@ Partial Class frmUser
         Me.btnNew.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnNew.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnNew.ImageIndex = 2
-        Me.btnNew.ImageList = Me.ImageList
         Me.btnNew.Location = New System.Drawing.Point(37, 46)
         Me.btnNew.Name = "btnNew"
         Me.btnNew.Size = New System.Drawing.Size(59, 26)

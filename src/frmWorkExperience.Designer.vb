@@ -182,7 +182,6 @@ Partial Class frmWorkExperience
 		Me.btnExit.FlatStyle = System.Windows.Forms.FlatStyle.Popup
 		Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
 		Me.btnExit.ImageIndex = 1
-		Me.btnExit.ImageList = Me.ImageList
 		Me.btnExit.Location = New System.Drawing.Point(326, 240)
 		Me.btnExit.Name = "btnExit"
 		Me.btnExit.Size = New System.Drawing.Size(67, 26)
@@ -201,7 +200,6 @@ Partial Class frmWorkExperience
 		Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Popup
 		Me.btnSave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
 		Me.btnSave.ImageIndex = 0
-		Me.btnSave.ImageList = Me.ImageList
 		Me.btnSave.Location = New System.Drawing.Point(252, 240)
 		Me.btnSave.Name = "btnSave"
 		Me.btnSave.Size = New System.Drawing.Size(67, 26)

@@ -1,5 +1,6 @@
 Imports System.Collections.Concurrent
 Imports System.Collections.Generic
+Imports System.Drawing
 Imports System.IO
 Imports System.Linq
 Imports System.Threading
@@ -15,7 +16,13 @@ Public Module Ui
     Private uiThread As Thread
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
-    Public ReadOnly Steps As New Queue(Of Action)
+    Private ReadOnly Steps As New Queue(Of KeyValuePair(Of Func(Of Boolean), Action))
+
+    ' Queues a step that runs on the UI thread, in its turn, once the condition holds: typically
+    ' once the window it works on is shown, even inside a modal loop.
+    Public Sub [When](ByVal condition As Func(Of Boolean), ByVal action As Action)
+        Steps.Enqueue(New KeyValuePair(Of Func(Of Boolean), Action)(condition, action))
+    End Sub
 
     ' Runs the action on the UI thread with a fresh database and no forms left open.
     Public Sub Run(ByVal action As Action)
@@ -32,18 +39,22 @@ Public Module Ui
                      Try
                          Reset()
                          action()
+                         If stepFailure IsNot Nothing Then Throw New Exception(stepFailure.ToString(), stepFailure)
                      Catch ex As Exception
                          failure = ex
                      End Try
                      done.Set()
                  End Sub)
         If Not done.Wait(60000) Then Throw New TimeoutException("the UI thread did not finish")
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
     Private invoker As Control
+    Private stepFailure As Exception
 
     Private Sub Pump()
+        ' An exception in an event handler would make Mono close every window; it fails the test.
+        AddHandler Application.ThreadException, Sub(sender, e) stepFailure = e.Exception
         invoker = New Control()
         invoker.CreateControl()
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 30}
@@ -63,13 +74,22 @@ Public Module Ui
             End If
         Next
         ' A step may open a modal window; it runs outside this handler so the timer goes on.
-        If Steps.Count > 0 Then invoker.BeginInvoke(Steps.Dequeue())
+        If Steps.Count > 0 AndAlso Steps.Peek().Key.Invoke() Then
+            Dim stepAction As Action = Steps.Dequeue().Value
+            invoker.BeginInvoke(New Action(Sub()
+                                               Try
+                                                   stepAction()
+                                               Catch ex As Exception
+                                                   stepFailure = ex
+                                               End Try
+                                           End Sub))
+        End If
     End Sub
 
     ' Lets the forms handle what is waiting (loads, paints, message boxes) for a moment.
     Public Sub Wait(Optional ByVal milliseconds As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
-        Do While Now < until OrElse Steps.Count > 0
+        Do While Now < until
             Application.DoEvents()
             Thread.Sleep(10)
         Loop
@@ -79,7 +99,23 @@ Public Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
         Next
+        ' The program's global windows, new for each test as at the program's start.
+        formMain = New frmMain
+        formEmployee = New frmEmployee
+        formRewardsPunishmentList = New frmRewardsPunishmentList
+        formTrainingList = New frmTrainingList
+        formTraining = New frmTraining
+        formDemissionList = New frmDemissionList
+        formEmployeeTransferList = New frmEmployeeTransferList
+        formUser = New frmUser
+        formEmployeeExportExcel = New frmEmployeeExportExcel
+        formWorkExperience = New frmWorkExperience
+        formSocialRelation = New frmSocialRelation
+        formSoftwareRegister = New frmSoftwareRegister
+        blnRegister = False
+        strDataGridQuery = Nothing
         Messages.Clear()
+        stepFailure = Nothing
         Answers.Clear()
         Steps.Clear()
         CloseDatabase()
@@ -115,6 +151,21 @@ Public Module Ui
         Dim books = Directory.GetFiles(Directory.GetCurrentDirectory(), "Book*.txt").OrderBy(Function(f) CInt(Path.GetFileNameWithoutExtension(f).Substring(4)))
         Return System.IO.File.ReadAllLines(books.Last()).Select(Function(l) l.Split(ControlChars.Tab)).ToArray()
     End Function
+
+    ' Puts an employee in (dates as the program writes them, e.g. 2026/3/5) and returns its key.
+    Public Function AddEmployee(ByVal number As String, ByVal name As String, Optional ByVal department As String = "研发部", Optional ByVal status As String = "在职", Optional ByVal more As String = "") As Integer
+        Sql("insert into Employee(eNumber,pName,Department,Status) values('" & number & "','" & name & "','" & department & "','" & status & "')")
+        Dim key As Integer = CInt(Sql("select max(KeyIndex) from Employee").Rows(0)(0))
+        If more <> "" Then Sql("update Employee set " & more & " where KeyIndex=" & key)
+        Return key
+    End Function
+
+    ' A mouse press on a grid cell, as the user's click reaches the form's MouseDown handler.
+    Public Sub ClickCell(ByVal grid As DataGrid, ByVal row As Integer, ByVal column As Integer, Optional ByVal clicks As Integer = 1)
+        Dim cell As Rectangle = grid.GetCellBounds(row, column)
+        Dim args As New MouseEventArgs(MouseButtons.Left, clicks, cell.X + 2, cell.Y + cell.Height \ 2, 0)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {args})
+    End Sub
 
     Public Function FindControl(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
