@@ -28,7 +28,7 @@ Public Class frmDemission
 
         cboEmployeeNumber.Text = gDemissionStructure.strEmployeeNumber
         cboEmployeeName.Text = gDemissionStructure.strEmployeeName
-        txtDemissionDate.Text = gDemissionStructure.strDemissionDate
+        txtDemissionDate.Value = CDate(gDemissionStructure.strDemissionDate)
         cboDemissionReason.Text = gDemissionStructure.strDemissionResaon
         txtOther.Text = gDemissionStructure.strOther
 

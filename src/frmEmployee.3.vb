@@ -182,8 +182,8 @@ Partial Public Class frmEmployee
         cboDepartment.Text = Trim(curEmployee.strDepartment)
         cboPosition.Text = Trim(curEmployee.strPosition)
         cboTitle.Text = Trim(curEmployee.strTitle)
-        txtComeDate.Text = Trim(curEmployee.strComeDate)
-        txtBirthday.Text = Trim(curEmployee.strBirthday)
+        txtComeDate.Value = CDate(Trim(curEmployee.strComeDate))
+        txtBirthday.Value = CDate(Trim(curEmployee.strBirthday))
         txtPersonalID.Text = Trim(curEmployee.strPersonalID)
         cboStatus.Text = Trim(curEmployee.strStatus)
         txtNationality.Text = Trim(curEmployee.strNationality)
@@ -195,8 +195,8 @@ Partial Public Class frmEmployee
         txtPassportDate.Text = Trim(curEmployee.strPassportDate)
         txtStrongSuit.Text = Trim(curEmployee.strStrongSuit)
         txtContractNumber.Text = Trim(curEmployee.strContractNumber)
-        txtContractStartDate.Text = Trim(curEmployee.strContractStartDate)
-        txtContractEndDate.Text = Trim(curEmployee.strContractEndDate)
+        txtContractStartDate.Value = CDate(Trim(curEmployee.strContractStartDate))
+        txtContractEndDate.Value = CDate(Trim(curEmployee.strContractEndDate))
         txtHukou.Text = Trim(curEmployee.strHukou)
 
         ' The photo loads only when the path is non-blank and the file exists; otherwise

@@ -55,7 +55,7 @@ Public Class frmEmployeeTransfer
     Private Sub FillControlBox()
         Me.cboEmployeeNumber.Text = gEmployeeTransferStructure.strEmployeeNumber
         Me.cboEmployeeName.Text = gEmployeeTransferStructure.strEmployeeName
-        Me.txtTransferDate.Text = gEmployeeTransferStructure.strTransferDate
+        Me.txtTransferDate.Value = CDate(gEmployeeTransferStructure.strTransferDate)
         Me.txtTransferReason.Text = gEmployeeTransferStructure.strTransferReason
         Me.cboOriginalDepartment.Text = gEmployeeTransferStructure.strOriginalDepartment
         Me.cboTransferDepartment.Text = gEmployeeTransferStructure.strTransferDepartment

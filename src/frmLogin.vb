@@ -1,6 +1,6 @@
 ''' <summary>
 ''' 启动窗体：打开数据库，检查注册与试用次数，验证用户后显示主窗口。
-''' 本对话框隐藏着等到主窗口关闭，程序随之结束。
+''' 主窗口关闭后本窗体也关闭，程序随之结束。
 ''' </summary>
 Public Class frmLogin
     Inherits System.Windows.Forms.Form
@@ -57,13 +57,8 @@ Public Class frmLogin
         End If
         strCurUserName = txtUserName.Text
         Me.Hide()
-        AddHandler formMain.FormClosed, AddressOf formMain_FormClosed
-        formMain.Show()
-    End Sub
-
-    '主窗口关闭时结束本对话框，程序随之结束
-    Private Sub formMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
-        Me.DialogResult = DialogResult.OK
+        formMain.ShowDialog()
+        Me.Close()
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

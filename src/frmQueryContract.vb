@@ -79,12 +79,12 @@ Public Class frmQueryContract
         ' December has no month 13, so next month wraps to January of the following year, which
         ' always has 31 days.
         If Now.Month = 12 Then
-            DatePickerStart.Text = CStr(Now.Year + 1) + "-" + "1" + "-" + "1"
-            DatePickerEnd.Text = CStr(Now.Year + 1) + "-" + "1" + "-" + CStr(System.DateTime.DaysInMonth(Now.Year + 1, 1))
+            DatePickerStart.Value = CDate(CStr(Now.Year + 1) + "-" + "1" + "-" + "1")
+            DatePickerEnd.Value = CDate(CStr(Now.Year + 1) + "-" + "1" + "-" + CStr(System.DateTime.DaysInMonth(Now.Year + 1, 1)))
         Else
             ' Month is at most 11 here, so Month + 1 is a valid month for DaysInMonth.
-            DatePickerStart.Text = CStr(Now.Year) + "-" + CStr(Now.Month + 1) + "-" + "1"
-            DatePickerEnd.Text = CStr(Now.Year) + "-" + CStr(Now.Month + 1) + "-" + CStr(System.DateTime.DaysInMonth(Now.Year, Now.Month + 1))
+            DatePickerStart.Value = CDate(CStr(Now.Year) + "-" + CStr(Now.Month + 1) + "-" + "1")
+            DatePickerEnd.Value = CDate(CStr(Now.Year) + "-" + CStr(Now.Month + 1) + "-" + CStr(System.DateTime.DaysInMonth(Now.Year, Now.Month + 1)))
         End If
         DatePickerStart.Enabled = False
         DatePickerEnd.Enabled = False

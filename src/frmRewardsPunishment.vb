@@ -102,7 +102,7 @@ Public Class frmRewardsPunishment
         ' Trim turns the one-space placeholder saved for an empty field back into an empty box.
         Me.cboEmployeeNumber.Text = Trim(gRewardsStructure.strEmployeeNumber)
         Me.cboEmployeeName.Text = Trim(gRewardsStructure.strEmployeeName)
-        Me.txtDate.Text = Trim(gRewardsStructure.strRewardsDate)
+        Me.txtDate.Value = CDate(Trim(gRewardsStructure.strRewardsDate))
         Me.txtReason.Text = Trim(gRewardsStructure.strRewardsResaon)
         Me.txtHow.Text = Trim(gRewardsStructure.strRewardsHow)
         Me.txtOther.Text = Trim(gRewardsStructure.strOther)

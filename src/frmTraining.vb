@@ -70,8 +70,8 @@ Partial Public Class frmTraining
         txtTrainingProvider.Text = Trim(gTrainingStructure.strTrainingProvider)
         txtTrainingContent.Text = Trim(gTrainingStructure.strTrainingContent)
         txtTrainingMode.Text = Trim(gTrainingStructure.strTrainingMode)
-        txtTrainingStartDate.Text = Trim(gTrainingStructure.strTrainingStartDate)
-        txtTrainingStopDate.Text = Trim(gTrainingStructure.strTrainingStopDate)
+        txtTrainingStartDate.Value = CDate(Trim(gTrainingStructure.strTrainingStartDate))
+        txtTrainingStopDate.Value = CDate(Trim(gTrainingStructure.strTrainingStopDate))
         txtTrainingFee.Text = Trim(gTrainingStructure.strTrainingFee)
         txtOther.Text = Trim(gTrainingStructure.strTrainingOther)
     End Sub

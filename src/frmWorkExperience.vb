@@ -81,8 +81,8 @@ Public Class frmWorkExperience
 
     Private Sub FillControlBox()
         ' Trim turns the single space stored for a blank field back into an empty box.
-        txtStartDate.Text = Trim(gEmployeeExperienceStructure.strStartDate)
-        txtEndDate.Text = Trim(gEmployeeExperienceStructure.strEndDate)
+        txtStartDate.Value = CDate(Trim(gEmployeeExperienceStructure.strStartDate))
+        txtEndDate.Value = CDate(Trim(gEmployeeExperienceStructure.strEndDate))
         txtCompany.Text = Trim(gEmployeeExperienceStructure.strCompany)
         txtDepartment.Text = Trim(gEmployeeExperienceStructure.strDepartment)
         txtPosition.Text = Trim(gEmployeeExperienceStructure.strPosition)

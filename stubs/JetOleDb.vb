@@ -171,6 +171,15 @@ Namespace JetOleDb
         Public Sub New(ByVal query As String, ByVal connection As OleDbConnection)
             SelectCommand = New OleDbCommand(query, connection)
         End Sub
+
+        ' The program shows what it fills in read-only grids. Mono's DataGrid fails on entering an
+        ' empty grid whose rows may be added to, so the filled tables take no new rows from a grid.
+        Public Overrides Function Fill(ByVal dataSet As DataSet) As Integer
+            Fill = MyBase.Fill(dataSet)
+            For Each table As DataTable In dataSet.Tables
+                table.DefaultView.AllowNew = False
+            Next
+        End Function
     End Class
 
     <SqliteFunction(Name:="jetdate", Arguments:=1, FuncType:=FunctionType.Scalar)> _
