@@ -12,9 +12,22 @@ Public Class frmMain
     Private strDepartment As String
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler Application.Idle, AddressOf EnableFormsAfterDialog
         AddTreeViewNode()
         strDataGridQuery = strEmployeeQuery & " ORDER BY eNumber"
         FillMainDataGrid()
+    End Sub
+
+    ' Mono, unlike .NET, leaves the other windows disabled when a modal dialog disposes itself, as
+    ' the record dialogs do; once no modal dialog is shown they are enabled again.
+    Private Sub EnableFormsAfterDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f As Form
+        For Each f In Application.OpenForms
+            If f.Modal And f.Visible And Not f.IsDisposed Then Exit Sub
+        Next
+        For Each f In Application.OpenForms
+            If Not f.Enabled Then f.Enabled = True
+        Next
     End Sub
 
     '建立部门树：根节点为全部员工，每个部门一个子节点

@@ -38,8 +38,11 @@ Public Module Ui
         work.Add(Sub()
                      Try
                          Reset()
-                         action()
-                         If stepFailure IsNot Nothing Then Throw New Exception(stepFailure.ToString(), stepFailure)
+                         Try
+                             action()
+                         Finally
+                             If stepFailure IsNot Nothing Then Throw New Exception(stepFailure.ToString(), stepFailure)
+                         End Try
                      Catch ex As Exception
                          failure = ex
                      End Try
@@ -67,22 +70,27 @@ Public Module Ui
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            ' After a failed step the modal windows are closed, so that the test ends and reports it.
+            If stepFailure IsNot Nothing AndAlso f.Modal AndAlso f.Visible Then f.DialogResult = DialogResult.Cancel
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
                 Return
             End If
         Next
-        ' A step may open a modal window; it runs outside this handler so the timer goes on.
+        ' A step may open a modal window; it runs from a timer of its own so this one goes on.
         If Steps.Count > 0 AndAlso Steps.Peek().Key.Invoke() Then
             Dim stepAction As Action = Steps.Dequeue().Value
-            invoker.BeginInvoke(New Action(Sub()
-                                               Try
-                                                   stepAction()
-                                               Catch ex As Exception
-                                                   stepFailure = ex
-                                               End Try
-                                           End Sub))
+            Dim once As New System.Windows.Forms.Timer With {.Interval = 1}
+            AddHandler once.Tick, Sub()
+                                      once.Stop()
+                                      Try
+                                          stepAction()
+                                      Catch ex As Exception
+                                          stepFailure = ex
+                                      End Try
+                                  End Sub
+            once.Start()
         End If
     End Sub
 
@@ -91,6 +99,7 @@ Public Module Ui
         Dim until As Date = Now.AddMilliseconds(milliseconds)
         Do While Now < until
             Application.DoEvents()
+            Application.RaiseIdle(EventArgs.Empty)
             Thread.Sleep(10)
         Loop
     End Sub
@@ -116,6 +125,9 @@ Public Module Ui
         strDataGridQuery = Nothing
         Messages.Clear()
         stepFailure = Nothing
+        For Each book As String In Directory.GetFiles(Directory.GetCurrentDirectory(), "Book*.txt")
+            System.IO.File.Delete(book)
+        Next
         Answers.Clear()
         Steps.Clear()
         CloseDatabase()
@@ -167,7 +179,25 @@ Public Module Ui
         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {args})
     End Sub
 
-    Public Function FindControl(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
+    ' The window of that kind now shown, or Nothing.
+    Public Function Shown(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso Not f.IsDisposed)
+    End Function
+
+    ' Queues steps for the dialog of that kind, once it is shown (in its modal loop if it has one).
+    Public Sub InDialog(Of T As Form)(ByVal action As Action(Of T))
+        [When](Function() Shown(Of T)() IsNot Nothing, Sub() action(Shown(Of T)()))
+    End Sub
+
+    ' Chooses a query field and value on a list window and runs the query.
+    Public Sub Query(ByVal field As ComboBox, ByVal value As ComboBox, ByVal query As Button, ByVal fieldText As String, ByVal valueText As String)
+        field.SelectedItem = fieldText
+        value.Text = valueText
+        query.PerformClick()
+    End Sub
+
+    ' The column of the table a grid shows, as text.
+    Public Function Column(ByVal grid As DataGrid, ByVal name As String) As String()
+        Return CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(name))).ToArray()
     End Function
 End Module
