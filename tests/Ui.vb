@@ -52,14 +52,11 @@ Public Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
-    Private invoker As Control
     Private stepFailure As Exception
 
     Private Sub Pump()
         ' An exception in an event handler would make Mono close every window; it fails the test.
         AddHandler Application.ThreadException, Sub(sender, e) stepFailure = e.Exception
-        invoker = New Control()
-        invoker.CreateControl()
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 30}
         AddHandler timer.Tick, AddressOf Tick
         timer.Start()
