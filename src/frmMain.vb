@@ -145,6 +145,9 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        ' Shown modally, the window also ends by its dialog result: once a dialog shown in it has
+        ' disposed itself, Mono no longer closes it otherwise.
+        Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub
 

@@ -54,4 +54,21 @@ Public Class LoginTests
                    Assert.Equal("0", Ui.Sql("select TryTimes from SystemOption").Rows(0)(0))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheExitMenuEndsTheProgramAfterADialogClosedItself()
+        Ui.Run(Sub()
+                   Dim login As New frmLogin
+                   Ui.When(Function() login.Visible, Sub()
+                                                         login.txtUserName.Text = "Admin"
+                                                         login.btnOK.PerformClick()
+                                                     End Sub)
+                   Ui.When(Function() formMain.Visible, Sub() formMain.mnuQueryContract.PerformClick())
+                   Ui.InDialog(Of frmQueryContract)(Sub(q) q.btnQuery.PerformClick())
+                   Ui.When(Function() formMain.Visible AndAlso Ui.Shown(Of frmQueryContract)() Is Nothing, Sub() formMain.mnuExit.PerformClick())
+                   ' The login dialog returns, so modMain.main returns and the program ends.
+                   login.ShowDialog()
+                   Assert.False(login.Visible)
+               End Sub)
+    End Sub
 End Class
