@@ -109,8 +109,8 @@ Public Class frmMain
     Private Sub DataGridEmployee_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridEmployee.MouseDown
         Dim dgtHitTest As DataGrid.HitTestInfo
         dgtHitTest = DataGridEmployee.HitTest(e.X, e.Y)
-        ' 双击某行即浏览该员工
-        If dgtHitTest.Type = DataGrid.HitTestType.Cell And e.Clicks > 1 Then
+        ' 点击某行即浏览该员工，与各记录列表相同
+        If dgtHitTest.Type = DataGrid.HitTestType.Cell Then
             DataGridEmployee.CurrentRowIndex = dgtHitTest.Row
             ShowEmployee(AddUpdateBrowseEmployee.BrowseEmployee)
         End If

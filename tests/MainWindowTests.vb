@@ -46,14 +46,14 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub BrowseLoadsTheDoubleClickedEmployeeAndNextAndPreviousMoveThroughTheList()
+    Public Sub BrowseLoadsTheClickedEmployeeAndNextAndPreviousMoveThroughTheList()
         Ui.Run(Sub()
                    Ui.AddEmployee("E001", "张三")
                    Ui.AddEmployee("E002", "李四")
                    Ui.AddEmployee("E003", "王五")
                    formMain.Show()
                    Ui.Wait()
-                   Ui.ClickCell(formMain.DataGridEmployee, 1, 1, 2)
+                   Ui.ClickCell(formMain.DataGridEmployee, 1, 1)
                    Ui.Wait()
                    Assert.True(formEmployee.Visible)
                    Assert.Equal("李四", formEmployee.txtName.Text)

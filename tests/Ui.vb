@@ -170,9 +170,9 @@ Public Module Ui
     End Function
 
     ' A mouse press on a grid cell, as the user's click reaches the form's MouseDown handler.
-    Public Sub ClickCell(ByVal grid As DataGrid, ByVal row As Integer, ByVal column As Integer, Optional ByVal clicks As Integer = 1)
+    Public Sub ClickCell(ByVal grid As DataGrid, ByVal row As Integer, ByVal column As Integer)
         Dim cell As Rectangle = grid.GetCellBounds(row, column)
-        Dim args As New MouseEventArgs(MouseButtons.Left, clicks, cell.X + 2, cell.Y + cell.Height \ 2, 0)
+        Dim args As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + cell.Height \ 2, 0)
         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {args})
     End Sub
 
