@@ -19,11 +19,12 @@ Public Class frmMain
     End Sub
 
     ' Mono, unlike .NET, leaves the other windows disabled when a modal dialog disposes itself, as
-    ' the record dialogs do; once no modal dialog is shown they are enabled again.
+    ' the record dialogs do; once no modal dialog is shown over this (modal) window they are
+    ' enabled again.
     Private Sub EnableFormsAfterDialog(ByVal sender As Object, ByVal e As EventArgs)
         Dim f As Form
         For Each f In Application.OpenForms
-            If f.Modal And f.Visible And Not f.IsDisposed Then Exit Sub
+            If f IsNot Me And f.Modal And f.Visible And Not f.IsDisposed Then Exit Sub
         Next
         For Each f In Application.OpenForms
             If Not f.Enabled Then f.Enabled = True

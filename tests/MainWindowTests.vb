@@ -13,17 +13,17 @@ Public Class MainWindowTests
                    Dim keyOne As Integer = Ui.AddEmployee("E001", "张三", "研发部")
                    Ui.AddEmployee("E002", "李四", "销售部")
                    Ui.AddEmployee("E003", "王五", "研发部", "离职")
-                   formMain.Show()
-                   Ui.Wait()
-                   Assert.Equal({"E001", "E002"}, Numbers())
-                   Dim root As TreeNode = formMain.TreeViewDepartment.Nodes(0)
-                   Assert.Equal({"研发部", "销售部"}, root.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
-                   formMain.TreeViewDepartment.SelectedNode = root.Nodes(0)
-                   Assert.Equal({"E001"}, Numbers())
-                   Assert.Equal(1, currentList.Count)
-                   Assert.Equal(keyOne, currentList.iEmployeeKeyIndex(0))
-                   formMain.TreeViewDepartment.SelectedNode = root
-                   Assert.Equal(2, currentList.Count)
+                   Ui.InMainWindow(Sub()
+                                       Assert.Equal({"E001", "E002"}, Numbers())
+                                       Dim root As TreeNode = formMain.TreeViewDepartment.Nodes(0)
+                                       Assert.Equal({"研发部", "销售部"}, root.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
+                                       formMain.TreeViewDepartment.SelectedNode = root.Nodes(0)
+                                       Assert.Equal({"E001"}, Numbers())
+                                       Assert.Equal(1, currentList.Count)
+                                       Assert.Equal(keyOne, currentList.iEmployeeKeyIndex(0))
+                                       formMain.TreeViewDepartment.SelectedNode = root
+                                       Assert.Equal(2, currentList.Count)
+                                   End Sub)
                End Sub)
     End Sub
 
@@ -32,16 +32,16 @@ Public Class MainWindowTests
         Ui.Run(Sub()
                    Ui.AddEmployee("E001", "张三")
                    Ui.AddEmployee("E002", "李四")
-                   formMain.Show()
-                   Ui.Wait()
-                   formMain.DataGridEmployee.CurrentRowIndex = 1
-                   Ui.Answers.Enqueue(DialogResult.No)
-                   formMain.mnuEmployeeDelete.PerformClick()
-                   Assert.Equal(2, Ui.Sql("select * from Employee").Rows.Count)
-                   Ui.Answers.Enqueue(DialogResult.Yes)
-                   formMain.mnuEmployeeDelete.PerformClick()
-                   Assert.Equal("E001", Ui.Sql("select eNumber from Employee").Rows.Cast(Of DataRow)().Single()(0))
-                   Assert.Equal({"E001"}, Numbers())
+                   Ui.InMainWindow(Sub()
+                                       formMain.DataGridEmployee.CurrentRowIndex = 1
+                                       Ui.Answers.Enqueue(DialogResult.No)
+                                       formMain.mnuEmployeeDelete.PerformClick()
+                                       Assert.Equal(2, Ui.Sql("select * from Employee").Rows.Count)
+                                       Ui.Answers.Enqueue(DialogResult.Yes)
+                                       formMain.mnuEmployeeDelete.PerformClick()
+                                       Assert.Equal("E001", Ui.Sql("select eNumber from Employee").Rows.Cast(Of DataRow)().Single()(0))
+                                       Assert.Equal({"E001"}, Numbers())
+                                   End Sub)
                End Sub)
     End Sub
 
@@ -51,54 +51,54 @@ Public Class MainWindowTests
                    Ui.AddEmployee("E001", "张三")
                    Ui.AddEmployee("E002", "李四")
                    Ui.AddEmployee("E003", "王五")
-                   formMain.Show()
-                   Ui.Wait()
-                   Ui.ClickCell(formMain.DataGridEmployee, 1, 1)
-                   Ui.Wait()
-                   Assert.True(formEmployee.Visible)
-                   Assert.Equal("李四", formEmployee.txtName.Text)
-                   formEmployee.btnNext.PerformClick()
-                   Assert.Equal("E003", formEmployee.txtNumber.Text)
-                   formEmployee.btnNext.PerformClick()
-                   Assert.Equal("E003", formEmployee.txtNumber.Text)
-                   formEmployee.btnFirst.PerformClick()
-                   formEmployee.btnPrevious.PerformClick()
-                   Assert.Equal("E001", formEmployee.txtNumber.Text)
-                   formEmployee.btnLast.PerformClick()
-                   formEmployee.btnPrevious.PerformClick()
-                   Assert.Equal("李四", formEmployee.txtName.Text)
+                   Ui.InMainWindow(Sub()
+                                       Ui.ClickCell(formMain.DataGridEmployee, 1, 1)
+                                       Ui.Wait()
+                                       Assert.True(formEmployee.Visible)
+                                       Assert.Equal("李四", formEmployee.txtName.Text)
+                                       formEmployee.btnNext.PerformClick()
+                                       Assert.Equal("E003", formEmployee.txtNumber.Text)
+                                       formEmployee.btnNext.PerformClick()
+                                       Assert.Equal("E003", formEmployee.txtNumber.Text)
+                                       formEmployee.btnFirst.PerformClick()
+                                       formEmployee.btnPrevious.PerformClick()
+                                       Assert.Equal("E001", formEmployee.txtNumber.Text)
+                                       formEmployee.btnLast.PerformClick()
+                                       formEmployee.btnPrevious.PerformClick()
+                                       Assert.Equal("李四", formEmployee.txtName.Text)
+                                   End Sub)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub TheMenuOpensEveryWindow()
         Ui.Run(Sub()
-                   formMain.Show()
-                   Ui.Wait()
-                   Dim opened As New List(Of String)
-                   Dim items As MenuItem() = {formMain.mnuEmployeeAdd, formMain.mnuExportExcel, formMain.mnuRewardsPunishment, formMain.mnuTraining,
-                       formMain.mnuDemission, formMain.mnuTransfer, formMain.mnuQueryBirthday, formMain.mnuQueryContract, formMain.mnuQueryJoinDate,
-                       formMain.mnuStatSex, formMain.mnuStatAge, formMain.mnuStatJoinYears, formMain.mnuDepartment, formMain.mnuPosition,
-                       formMain.mnuTitle, formMain.mnuUser, formMain.mnuRegister}
-                   For Each item As MenuItem In items
-                       ' Records the window the item opened and closes it, inside its modal loop if it has one.
-                       Ui.When(Function() True, Sub()
-                                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                                        If f IsNot formMain AndAlso f.Visible Then
-                                                            opened.Add(f.GetType().Name)
-                                                            f.Dispose()
-                                                        End If
-                                                    Next
-                                                End Sub)
-                       item.PerformClick()
-                       Ui.Wait()
-                   Next
-                   Assert.Equal({"frmEmployee", "frmEmployeeExportExcel", "frmRewardsPunishmentList", "frmTrainingList", "frmDemissionList",
-                       "frmEmployeeTransferList", "frmQueryBirthday", "frmQueryContract", "frmQueryJoinDate", "frmStatChart", "frmAgeStat",
-                       "frmJoinYears", "frmDepartment", "frmPosition", "frmTitle", "frmUser", "frmSoftwareRegister"}, opened.ToArray())
-                   ' A window that was closed is made anew when its item is chosen again.
-                   formMain.mnuRewardsPunishment.PerformClick()
-                   Assert.True(formRewardsPunishmentList.Visible)
+                   Ui.InMainWindow(Sub()
+                                       Dim opened As New List(Of String)
+                                       Dim items As MenuItem() = {formMain.mnuEmployeeAdd, formMain.mnuExportExcel, formMain.mnuRewardsPunishment, formMain.mnuTraining,
+                                           formMain.mnuDemission, formMain.mnuTransfer, formMain.mnuQueryBirthday, formMain.mnuQueryContract, formMain.mnuQueryJoinDate,
+                                           formMain.mnuStatSex, formMain.mnuStatAge, formMain.mnuStatJoinYears, formMain.mnuDepartment, formMain.mnuPosition,
+                                           formMain.mnuTitle, formMain.mnuUser, formMain.mnuRegister}
+                                       For Each item As MenuItem In items
+                                           ' Records the window the item opened and closes it, inside its modal loop if it has one.
+                                           Ui.When(Function() True, Sub()
+                                                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                                            If f IsNot formMain AndAlso f.Visible Then
+                                                                                opened.Add(f.GetType().Name)
+                                                                                f.Dispose()
+                                                                            End If
+                                                                        Next
+                                                                    End Sub)
+                                           item.PerformClick()
+                                           Ui.Wait()
+                                       Next
+                                       Assert.Equal({"frmEmployee", "frmEmployeeExportExcel", "frmRewardsPunishmentList", "frmTrainingList", "frmDemissionList",
+                                           "frmEmployeeTransferList", "frmQueryBirthday", "frmQueryContract", "frmQueryJoinDate", "frmStatChart", "frmAgeStat",
+                                           "frmJoinYears", "frmDepartment", "frmPosition", "frmTitle", "frmUser", "frmSoftwareRegister"}, opened.ToArray())
+                                       ' A window that was closed is made anew when its item is chosen again.
+                                       formMain.mnuRewardsPunishment.PerformClick()
+                                       Assert.True(formRewardsPunishmentList.Visible)
+                                   End Sub)
                End Sub)
     End Sub
 End Class

@@ -18,22 +18,22 @@ Public Class QueryTests
                    Ui.AddEmployee("B", "乙", more:="Birthday='" & Text(New Date(1991, today.Month, If(today.Day = 1, 2, 1))) & "'")
                    ' The 5th lies between the 1st and the 31st as numbers, though not as text.
                    Ui.AddEmployee("C", "丙", more:="Birthday='" & Text(New Date(1992, nextMonth.Month, 5)) & "'")
-                   formMain.Show()
-                   Ui.Wait()
-                   Dim results As New List(Of String())
-                   For Each choice As String In {"RadioToday", "RadioThisMonth", "RadioNextMonth"}
-                       Dim radio As String = choice
-                       Ui.InDialog(Of frmQueryBirthday)(Sub(q)
-                                                            CType(q.Controls.Find(radio, True)(0), RadioButton).Checked = True
-                                                            q.btnQuery.PerformClick()
-                                                        End Sub)
-                       formMain.mnuQueryBirthday.PerformClick()
-                       Ui.Wait()
-                       results.Add(Listed())
-                   Next
-                   Assert.Equal({"A"}, results(0))
-                   Assert.Equal({"A", "B"}, results(1))
-                   Assert.Equal({"C"}, results(2))
+                   Ui.InMainWindow(Sub()
+                                       Dim results As New List(Of String())
+                                       For Each choice As String In {"RadioToday", "RadioThisMonth", "RadioNextMonth"}
+                                           Dim radio As String = choice
+                                           Ui.InDialog(Of frmQueryBirthday)(Sub(q)
+                                                                                CType(q.Controls.Find(radio, True)(0), RadioButton).Checked = True
+                                                                                q.btnQuery.PerformClick()
+                                                                            End Sub)
+                                           formMain.mnuQueryBirthday.PerformClick()
+                                           Ui.Wait()
+                                           results.Add(Listed())
+                                       Next
+                                       Assert.Equal({"A"}, results(0))
+                                       Assert.Equal({"A", "B"}, results(1))
+                                       Assert.Equal({"C"}, results(2))
+                                   End Sub)
                End Sub)
     End Sub
 
@@ -46,27 +46,28 @@ Public Class QueryTests
                    Ui.AddEmployee("C", "丙", more:="ContractEndDate='" & Text(today.AddMonths(1)) & "'")
                    Ui.AddEmployee("D", "丁", more:="ContractStartDate='2026/3/5'")
                    Ui.AddEmployee("E", "戊", more:="ContractStartDate='2025/12/31'")
-                   formMain.Show()
-                   Ui.Wait()
-                   Dim results As New List(Of String())
-                   For Each choice As String In {"RadioToday", "RadioThisMonth", "RadioNextMonth", "RadioContractStartDate"}
-                       Dim radio As String = choice
-                       Ui.InDialog(Of frmQueryContract)(Sub(q)
-                                                            CType(q.Controls.Find(radio, True)(0), RadioButton).Checked = True
-                                                            If radio = "RadioContractStartDate" Then
-                                                                q.DatePickerStart.Value = New Date(2026, 1, 1)
-                                                                q.DatePickerEnd.Value = New Date(2026, 12, 31)
-                                                            End If
-                                                            q.btnQuery.PerformClick()
-                                                        End Sub)
-                       formMain.mnuQueryContract.PerformClick()
-                       Ui.Wait()
-                       results.Add(Listed())
-                   Next
-                   Assert.Equal({"A"}, results(0))
-                   Assert.Equal({"A", "B"}, results(1))
-                   Assert.Equal({"C"}, results(2))
-                   Assert.Equal({"D"}, results(3))
+                   Ui.InMainWindow(Sub()
+                                       Dim results As New List(Of String())
+                                       For Each choice As String In {"RadioToday", "RadioThisMonth", "RadioNextMonth", "RadioContractStartDate"}
+                                           Dim radio As String = choice
+                                           Ui.InDialog(Of frmQueryContract)(Sub(q)
+                                                                                CType(q.Controls.Find(radio, True)(0), RadioButton).Checked = True
+                                                                                If radio = "RadioContractStartDate" Then
+                                                                                    q.DatePickerStart.Value = New Date(2026, 1, 1)
+                                                                                    q.DatePickerEnd.Value = New Date(2026, 12, 31)
+                                                                                End If
+                                                                                q.btnQuery.PerformClick()
+                                                                            End Sub)
+                                           formMain.mnuQueryContract.PerformClick()
+                                           Ui.Wait()
+                                           Assert.True(formMain.Enabled)
+                                           results.Add(Listed())
+                                       Next
+                                       Assert.Equal({"A"}, results(0))
+                                       Assert.Equal({"A", "B"}, results(1))
+                                       Assert.Equal({"C"}, results(2))
+                                       Assert.Equal({"D"}, results(3))
+                                   End Sub)
                End Sub)
     End Sub
 
@@ -76,16 +77,16 @@ Public Class QueryTests
                    Ui.AddEmployee("A", "甲", more:="ComeDate='2026/3/5'")
                    Ui.AddEmployee("B", "乙", more:="ComeDate='2025/12/31'")
                    Ui.AddEmployee("C", "丙", more:="ComeDate='2026/12/31'")
-                   formMain.Show()
-                   Ui.Wait()
-                   Ui.InDialog(Of frmQueryJoinDate)(Sub(q)
-                                                        q.DatePickerStart.Value = New Date(2026, 1, 1)
-                                                        q.DatePickerEnd.Value = New Date(2026, 12, 31)
-                                                        q.btnQuery.PerformClick()
-                                                    End Sub)
-                   formMain.mnuQueryJoinDate.PerformClick()
-                   Ui.Wait()
-                   Assert.Equal({"A", "C"}, Listed())
+                   Ui.InMainWindow(Sub()
+                                       Ui.InDialog(Of frmQueryJoinDate)(Sub(q)
+                                                                            q.DatePickerStart.Value = New Date(2026, 1, 1)
+                                                                            q.DatePickerEnd.Value = New Date(2026, 12, 31)
+                                                                            q.btnQuery.PerformClick()
+                                                                        End Sub)
+                                       formMain.mnuQueryJoinDate.PerformClick()
+                                       Ui.Wait()
+                                       Assert.Equal({"A", "C"}, Listed())
+                                   End Sub)
                End Sub)
     End Sub
 End Class

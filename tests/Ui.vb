@@ -91,6 +91,23 @@ Public Module Ui
         End If
     End Sub
 
+    ' Shows the main window modally, as frmLogin does, runs the action inside its modal loop, then
+    ' closes it.
+    Public Sub InMainWindow(ByVal action As Action)
+        Dim failure As Exception = Nothing
+        [When](Function() formMain.Visible, Sub()
+                                               Wait()
+                                               Try
+                                                   action()
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                               formMain.DialogResult = DialogResult.Cancel
+                                           End Sub)
+        formMain.ShowDialog()
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
+    End Sub
+
     ' Lets the forms handle what is waiting (loads, paints, message boxes) for a moment.
     Public Sub Wait(Optional ByVal milliseconds As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(milliseconds)

@@ -41,23 +41,24 @@ Public Class UserTests
     Public Sub UsersAreListedAdminIsNotDeletedOthersAreAndAPasswordIsCleared()
         Ui.Run(Sub()
                    Ui.Sql("insert into UserList values('张三','secret');insert into UserList values('李四','pw')")
-                   formMain.Show()
-                   formMain.mnuUser.PerformClick()
-                   Ui.Wait()
-                   Dim userForm As frmUser = formUser
-                   Assert.Equal({"Admin", "张三", "李四"}, userForm.cboUserName.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray())
-                   userForm.cboUserName.Text = "Admin"
-                   userForm.btnDelete.PerformClick()
-                   Assert.Equal("管理员账号 Admin 不能被删除!", Ui.Messages.Last())
-                   userForm.cboUserName.Text = "李四"
-                   userForm.btnDelete.PerformClick()
-                   Assert.Equal({"Admin", "张三"}, Users())
-                   userForm.cboUserName.Text = "张三"
-                   userForm.btnDeletePWD.PerformClick()
-                   Assert.Equal("", Ui.Sql("select ePassword from UserList where UserName='张三'").Rows(0)(0))
-                   userForm.btnNew.PerformClick()
-                   Ui.Wait()
-                   Assert.NotNull(Ui.Shown(Of frmNewUser)())
+                   Ui.InMainWindow(Sub()
+                                       formMain.mnuUser.PerformClick()
+                                       Ui.Wait()
+                                       Dim userForm As frmUser = formUser
+                                       Assert.Equal({"Admin", "张三", "李四"}, userForm.cboUserName.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray())
+                                       userForm.cboUserName.Text = "Admin"
+                                       userForm.btnDelete.PerformClick()
+                                       Assert.Equal("管理员账号 Admin 不能被删除!", Ui.Messages.Last())
+                                       userForm.cboUserName.Text = "李四"
+                                       userForm.btnDelete.PerformClick()
+                                       Assert.Equal({"Admin", "张三"}, Users())
+                                       userForm.cboUserName.Text = "张三"
+                                       userForm.btnDeletePWD.PerformClick()
+                                       Assert.Equal("", Ui.Sql("select ePassword from UserList where UserName='张三'").Rows(0)(0))
+                                       userForm.btnNew.PerformClick()
+                                       Ui.Wait()
+                                       Assert.NotNull(Ui.Shown(Of frmNewUser)())
+                                   End Sub)
                End Sub)
     End Sub
 End Class
