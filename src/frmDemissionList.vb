@@ -103,6 +103,7 @@ Public Class frmDemissionList
         ' fill.
         iDemissionCount = dsDemission.Tables(0).Rows.Count
         datagridstyle0.MappingName = dsDemission.Tables(0).TableName
+        UnselectGridRows(DataGridDemission)
         DataGridDemission.TableStyles.Clear()
         DataGridDemission.TableStyles.Add(datagridstyle0)
         ' "Table" is the name Fill gives the first result table, the same table whose name becomes

@@ -235,6 +235,7 @@ Partial Public Class frmEmployee
         ' Tables("Table") lookup below refer to the same table. A style whose mapping name does
         ' not match the bound table is ignored by the grid.
         mytable.MappingName = mydataset.Tables(0).TableName
+        UnselectGridRows(DataGridTraining)
         DataGridTraining.TableStyles.Clear()
         DataGridTraining.TableStyles.Add(mytable)
         DataGridTraining.DataSource = mydataset.Tables("Table")
@@ -268,6 +269,7 @@ Partial Public Class frmEmployee
         CnDataAdapter.Fill(mydataset)
 
         mytable.MappingName = mydataset.Tables(0).TableName
+        UnselectGridRows(DataGridRewards)
         DataGridRewards.TableStyles.Clear()
         DataGridRewards.TableStyles.Add(mytable)
         DataGridRewards.DataSource = mydataset.Tables("Table")
@@ -299,6 +301,7 @@ Partial Public Class frmEmployee
         CnDataAdapter.Fill(mydataset)
 
         mytable.MappingName = mydataset.Tables(0).TableName
+        UnselectGridRows(DataGridTransfer)
         DataGridTransfer.TableStyles.Clear()
         DataGridTransfer.TableStyles.Add(mytable)
         DataGridTransfer.DataSource = mydataset.Tables("Table")
@@ -333,6 +336,7 @@ Partial Public Class frmEmployee
         iExperience = mydataset.Tables(0).Rows.Count
 
         mytable.MappingName = mydataset.Tables(0).TableName
+        UnselectGridRows(DataGridExperience)
         DataGridExperience.TableStyles.Clear()
         DataGridExperience.TableStyles.Add(mytable)
         DataGridExperience.DataSource = mydataset.Tables("Table")
@@ -367,6 +371,7 @@ Partial Public Class frmEmployee
         iSocietyRelation = mydataset.Tables(0).Rows.Count
 
         mytable.MappingName = mydataset.Tables(0).TableName
+        UnselectGridRows(DataGridSocietyRelation)
         DataGridSocietyRelation.TableStyles.Clear()
         DataGridSocietyRelation.TableStyles.Add(mytable)
         DataGridSocietyRelation.DataSource = mydataset.Tables("Table")

@@ -106,6 +106,7 @@ Public Class frmEmployeeTransferList
         ' every time the grid is rebound.
         iTransferCount = ds.Tables(0).Rows.Count
         myDataGridTableStyle.MappingName = ds.Tables(0).TableName
+        UnselectGridRows(Me.DataGridTransfer)
         Me.DataGridTransfer.TableStyles.Clear()
         Me.DataGridTransfer.TableStyles.Add(myDataGridTableStyle)
         Me.DataGridTransfer.DataSource = ds.Tables.Item("Table")

@@ -71,6 +71,7 @@ Public Class frmMain
         adapter.Fill(ds)
 
         TableStyle.MappingName = "Table"
+        UnselectGridRows(DataGridEmployee)
         DataGridEmployee.TableStyles.Clear()
         DataGridEmployee.TableStyles.Add(TableStyle)
         DataGridEmployee.DataSource = ds.Tables("Table")

@@ -73,6 +73,7 @@ Public Class frmRewardsPunishmentList
         ' The style must match the filled table's name (the adapter's default is "Table") or the
         ' grid ignores it.
         TableStyle.MappingName = dsRewards.Tables(0).TableName
+        UnselectGridRows(DataGridRewards)
         DataGridRewards.TableStyles.Clear()
         DataGridRewards.TableStyles.Add(TableStyle)
         DataGridRewards.DataSource = dsRewards.Tables("Table")

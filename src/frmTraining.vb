@@ -62,6 +62,7 @@ Partial Public Class frmTraining
         txtTrainingFee.Text = ""
         txtOther.Text = ""
         ' Clears trainees left from a previously shown course.
+        UnselectGridRows(DataGridTrainee)
         DataGridTrainee.DataSource = Nothing
     End Sub
 
@@ -172,6 +173,7 @@ Partial Public Class frmTraining
         ' Bounds the row loop in btnDeleteTrainee_Click.
         iTraineeCount = ds.Tables(0).Rows.Count()
         dgts.MappingName = ds.Tables(0).TableName
+        UnselectGridRows(DataGridTrainee)
         DataGridTrainee.TableStyles.Clear()
         DataGridTrainee.TableStyles.Add(dgts)
         ' Fill names the first table "Table", which is the MappingName given to the style above.

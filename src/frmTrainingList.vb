@@ -27,6 +27,7 @@ Public Class frmTrainingList
         ' The table style applies only when MappingName equals the bound table's name. Fill names
         ' its first table "Table", which is the name used on the next lines.
         tablestyle.MappingName = dataset.Tables(0).TableName
+        UnselectGridRows(DataGridTraining)
         DataGridTraining.TableStyles.Clear()
         DataGridTraining.TableStyles.Add(tablestyle)
         DataGridTraining.DataSource = dataset.Tables("Table")

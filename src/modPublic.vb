@@ -81,6 +81,17 @@ Module modPublic
         cmd.Parameters.Add(param)
     End Sub
 
+    ' Mono's DataGrid, unlike .NET's, keeps its selected rows when another table is bound to it,
+    ' and its next click fails on one past the end of a shorter table: each fill unselects them
+    ' before it binds.
+    Friend Sub UnselectGridRows(ByVal grid As DataGrid)
+        Dim table As DataTable = TryCast(grid.DataSource, DataTable)
+        If table Is Nothing Then Exit Sub
+        For i As Integer = 0 To table.Rows.Count - 1
+            If grid.IsSelected(i) Then grid.UnSelect(i)
+        Next
+    End Sub
+
     ''' <summary>
     ''' Returns the value of one SystemOption column as a string, with NULL read as "".
     ''' </summary>

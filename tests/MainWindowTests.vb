@@ -28,12 +28,14 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub DeleteRemovesTheChosenEmployeeOnlyWhenConfirmed()
+    Public Sub DeleteRemovesTheChosenEmployeeOnlyWhenConfirmedAndTheGridTakesAClickAfterIt()
         Ui.Run(Sub()
                    Ui.AddEmployee("E001", "张三")
                    Ui.AddEmployee("E002", "李四")
                    Ui.InMainWindow(Sub()
+                                       ' The last row, chosen as a click on its row header does.
                                        formMain.DataGridEmployee.CurrentRowIndex = 1
+                                       formMain.DataGridEmployee.Select(1)
                                        Ui.Answers.Enqueue(DialogResult.No)
                                        formMain.mnuEmployeeDelete.PerformClick()
                                        Assert.Equal(2, Ui.Sql("select * from Employee").Rows.Count)
@@ -41,6 +43,9 @@ Public Class MainWindowTests
                                        formMain.mnuEmployeeDelete.PerformClick()
                                        Assert.Equal("E001", Ui.Sql("select eNumber from Employee").Rows.Cast(Of DataRow)().Single()(0))
                                        Assert.Equal({"E001"}, Numbers())
+                                       ' The grid still takes a click on a cell.
+                                       Ui.ClickCell(formMain.DataGridEmployee, 0, 1)
+                                       Assert.Equal("E001", formEmployee.txtNumber.Text)
                                    End Sub)
                End Sub)
     End Sub

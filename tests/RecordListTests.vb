@@ -43,10 +43,13 @@ Public Class RecordListTests
                                        Assert.Equal({"奖惩日期", "员工编号", "员工姓名", "奖惩事由", "奖惩方式", "备注"}, book(0))
                                        Assert.Equal({"2024/5/1", "E001", "张三", "全勤", "表扬", " "}, book(2))
 
-                                       list.DataGridRewards.Select(0)
+                                       list.DataGridRewards.Select(1)
                                        Ui.Answers.Enqueue(DialogResult.Yes)
                                        list.btnDelete.PerformClick()
-                                       Assert.Equal({"E001"}, Ui.Sql("select EmployeeNumber from RewardsPunishment").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+                                       Assert.Equal({"E002"}, Ui.Sql("select EmployeeNumber from RewardsPunishment").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+                                       ' After the last row was deleted, the grid still takes a click on a cell.
+                                       Ui.InDialog(Of frmRewardsPunishment)(Sub(edit) edit.btnExit.PerformClick())
+                                       Ui.ClickCell(list.DataGridRewards, 0, 1)
                                    End Sub)
                End Sub)
     End Sub
