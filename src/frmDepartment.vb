@@ -129,10 +129,11 @@ Public Class frmDepartment
         Dim index As Integer
         If lstDepartment.SelectedIndex > 0 Then
             index = lstDepartment.SelectedIndex - 1
-            ' Copy the item above the previous one, then drop the original. The target index is
-            ' saved first so the moved item can be selected again.
+            ' Copy the item above the previous one, then drop the original, now two below the copy.
+            ' The target index is saved first: the removal and the reselection use it, as Mono,
+            ' unlike .NET, does not move the selection down with the inserted copy.
             lstDepartment.Items.Insert(lstDepartment.SelectedIndex - 1, lstDepartment.Items.Item(lstDepartment.SelectedIndex))
-            lstDepartment.Items.RemoveAt(lstDepartment.SelectedIndex)
+            lstDepartment.Items.RemoveAt(index + 2)
             lstDepartment.SelectedIndex = index
         End If
     End Sub

@@ -141,7 +141,7 @@ Public Class frmPosition
         If lstPosition.SelectedIndex > 0 Then
             i = lstPosition.SelectedIndex - 1
             lstPosition.Items.Insert(lstPosition.SelectedIndex - 1, lstPosition.Items(lstPosition.SelectedIndex))
-            lstPosition.Items.RemoveAt(lstPosition.SelectedIndex)
+            lstPosition.Items.RemoveAt(i + 2)
             lstPosition.SelectedIndex = i
         End If
     End Sub

@@ -119,11 +119,12 @@ Public Class frmTitle
         On Error Resume Next
         Dim intIndex As Integer
         If lstTitle.SelectedIndex > 0 Then
-            ' The target index is taken before the list changes, so reselecting does not depend on
-            ' where the selection ends up after the insert and removal.
+            ' The target index is taken before the list changes, so the removal of the original (two
+            ' below the copy) and reselecting do not depend on where the selection ends up after
+            ' the insert.
             intIndex = lstTitle.SelectedIndex - 1
             lstTitle.Items.Insert(lstTitle.SelectedIndex - 1, lstTitle.Items(lstTitle.SelectedIndex))
-            lstTitle.Items.RemoveAt(lstTitle.SelectedIndex)
+            lstTitle.Items.RemoveAt(intIndex + 2)
             lstTitle.SelectedIndex = intIndex
         End If
     End Sub

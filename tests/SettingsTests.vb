@@ -25,6 +25,9 @@ Public Class SettingsTests
                                        Ui.InDialog(Of frmDepartment)(Sub(d)
                                                                          d.lstDepartment.SelectedIndex = 2
                                                                          d.btnUp.PerformClick()
+                                                                         ' The entry moves one place up and stays selected.
+                                                                         Assert.Equal({"技术部", "财务部", "销售部"}, d.lstDepartment.Items.Cast(Of String)().ToArray())
+                                                                         Assert.Equal(1, d.lstDepartment.SelectedIndex)
                                                                          d.lstDepartment.SelectedIndex = 2
                                                                          Ui.Answers.Enqueue(DialogResult.Yes)
                                                                          d.btnDelete.PerformClick()
@@ -41,7 +44,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub PositionsAndTitlesAreRenamedWithTheirEmployeesAndSavedOnExit()
+    Public Sub PositionsAndTitlesAreRenamedWithTheirEmployeesMovedAndSavedOnExit()
         Ui.Run(Sub()
                    Ui.Sql("insert into ePosition values('0','经理');insert into Title values('0','工程师')")
                    Ui.AddEmployee("E1", "甲", more:="thePosition='经理',theTitle='工程师'")
@@ -65,12 +68,18 @@ Public Class SettingsTests
                                                                     Ui.Answers.Enqueue(DialogResult.Yes)
                                                                     Ui.Answers.Enqueue(DialogResult.Yes)
                                                                     t.btnModify.PerformClick()
+                                                                    t.txtTitle.Text = "助理工程师"
+                                                                    t.btnAdd.PerformClick()
+                                                                    t.lstTitle.SelectedIndex = 1
+                                                                    t.btnUp.PerformClick()
+                                                                    Assert.Equal({"助理工程师", "高级工程师"}, t.lstTitle.Items.Cast(Of String)().ToArray())
+                                                                    Assert.Equal(0, t.lstTitle.SelectedIndex)
                                                                     t.btnExit.PerformClick()
                                                                 End Sub)
                                        formMain.mnuTitle.PerformClick()
                                        Ui.Wait()
                                        Assert.Equal({"职员", "总经理"}, Names("ePosition", "PositionName"))
-                                       Assert.Equal({"高级工程师"}, Names("Title", "TitleName"))
+                                       Assert.Equal({"助理工程师", "高级工程师"}, Names("Title", "TitleName"))
                                        Assert.Equal({"总经理", "高级工程师"}, Ui.Sql("select thePosition,theTitle from Employee").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
                                        Assert.Equal({"总经理"}, Ui.Column(formMain.DataGridEmployee, "职位"))
                                    End Sub)
