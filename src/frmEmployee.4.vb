@@ -15,8 +15,8 @@ Partial Public Class frmEmployee
         cboDepartment.Text = ""
         cboPosition.Text = ""
         cboTitle.Text = ""
-        txtComeDate.Text = ""
-        txtBirthday.Text = ""
+        txtComeDate.Value = Now
+        txtBirthday.Value = Now
         txtPersonalID.Text = ""
         cboStatus.Text = ""
         txtNationality.Text = ""
@@ -29,8 +29,8 @@ Partial Public Class frmEmployee
         txtPassportDate.Text = ""
         txtStrongSuit.Text = ""
         txtContractNumber.Text = ""
-        txtContractStartDate.Text = ""
-        txtContractEndDate.Text = ""
+        txtContractStartDate.Value = Now
+        txtContractEndDate.Value = Now
         txtHukou.Text = ""
         txtPhoto.Text = ""
         picEmployee.Image = Nothing
@@ -66,6 +66,11 @@ Partial Public Class frmEmployee
         txtContactOther.Text = ""
 
         txtEmployeeOther.Text = ""
+        ' Mono, unlike .NET, keeps a combo box's item selected when its text is emptied, and then
+        ' choosing that item again does not fill the box.
+        For Each cbo As ComboBox In New ComboBox() {cboSex, cboDepartment, cboPosition, cboTitle, cboStatus, cboMarried, cboPolitical, cboFirstBachelor, cboSecondBachelor, cboThirdBachelor}
+            cbo.SelectedIndex = -1
+        Next
 
     End Sub
     Private Sub GetDepartment()

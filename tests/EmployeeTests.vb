@@ -2,7 +2,7 @@ Imports System.Linq
 
 Public Class EmployeeTests
     <Fact>
-    Public Sub AddRefusesAnEmptyNumberOrStatusAndSavesTheEmployee()
+    Public Sub AddRefusesAnEmptyNumberOrStatusAndSavesTheEmployeeThenContinuesEmpty()
         Ui.Run(Sub()
                    Ui.Sql("insert into Department values('0','研发部')")
                    Ui.InMainWindow(Sub()
@@ -16,15 +16,26 @@ Public Class EmployeeTests
                                        formEmployee.btnSave.PerformClick()
                                        Assert.Equal("员工在职状态不能为空!", Ui.Messages.Last())
                                        Assert.Equal(0, Ui.Sql("select * from Employee").Rows.Count)
-                                       formEmployee.cboStatus.Text = "在职"
+                                       formEmployee.cboSex.SelectedIndex = 0
+                                       formEmployee.cboStatus.SelectedIndex = 0
                                        formEmployee.txtBirthday.Value = New Date(1990, 3, 5)
                                        formEmployee.txtEmployeeOther.Text = "备注"
+                                       Ui.Answers.Enqueue(DialogResult.Yes)
                                        formEmployee.btnSave.PerformClick()
                                        Assert.Equal("添加成功！ 是否需要继续添加 ?", Ui.Messages.Last())
                                        Dim row As DataRow = Ui.Sql("select * from Employee").Rows.Cast(Of DataRow)().Single()
                                        Assert.Equal({"E010", "赵六", "研发部", "在职", "1990/3/5", "备注", "无"},
                                                     {row("eNumber"), row("pName"), row("Department"), row("Status"), row("Birthday"), row("EmployeeOther"), row("thePosition")})
                                        Assert.Equal({"E010"}, Ui.Column(formMain.DataGridEmployee, "员工编号"))
+                                       ' Continued, the window is empty: the same picks fill it again, and the dates are today's.
+                                       formEmployee.txtNumber.Text = "E011"
+                                       formEmployee.txtName.Text = "钱七"
+                                       formEmployee.cboDepartment.Text = "研发部"
+                                       formEmployee.cboSex.SelectedIndex = 0
+                                       formEmployee.cboStatus.SelectedIndex = 0
+                                       formEmployee.btnSave.PerformClick()
+                                       row = Ui.Sql("select * from Employee where eNumber='E011'").Rows(0)
+                                       Assert.Equal({"男", "在职", Now.ToShortDateString(), Now.ToShortDateString(), " "}, {row("Sex"), row("Status"), row("Birthday"), row("ComeDate"), row("EmployeeOther")})
                                    End Sub)
                End Sub)
     End Sub
