@@ -98,6 +98,8 @@ Public Class frmMain
             GetEmployee(currentList.iEmployeeKeyIndex(currentList.CurrentIndex))
         End If
         EmployeeFormStatus = status
+        ' 员工窗体已打开时先关闭，新窗体在 Load 中按所选模式显示所选员工
+        formEmployee.Dispose()
         ShowGlobalForm(formEmployee)
     End Sub
 

@@ -76,6 +76,26 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ChoosingAnotherEmployeeWhileTheWindowIsOpenShowsThatOneAndASaveKeepsTheFirst()
+        Ui.Run(Sub()
+                   Ui.AddEmployee("E101", "张三")
+                   Ui.AddEmployee("E102", "李四")
+                   Ui.InMainWindow(Sub()
+                                       Ui.ClickCell(formMain.DataGridEmployee, 1, 1)
+                                       Ui.Wait()
+                                       Ui.ClickCell(formMain.DataGridEmployee, 0, 1)
+                                       Ui.Wait()
+                                       Assert.Equal("E101", formEmployee.txtNumber.Text)
+                                       formEmployee.btnSave.PerformClick()
+                                       Assert.Equal({"张三", "李四"}, Ui.Sql("select pName from Employee order by eNumber").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+                                       formMain.mnuEmployeeAdd.PerformClick()
+                                       Ui.Wait()
+                                       Assert.Equal("", formEmployee.txtNumber.Text)
+                                   End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheMenuOpensEveryWindow()
         Ui.Run(Sub()
                    Ui.InMainWindow(Sub()
