@@ -38,7 +38,7 @@ Public Class frmDemission
 
         cboEmployeeNumber.Text = ""
         cboEmployeeName.Text = ""
-        txtDemissionDate.Text = ""
+        txtDemissionDate.Value = Now
         cboDemissionReason.Text = ""
         txtOther.Text = ""
 

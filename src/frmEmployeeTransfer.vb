@@ -68,7 +68,7 @@ Public Class frmEmployeeTransfer
     Private Sub ClearAllInputBox()
         Me.cboEmployeeNumber.Text = ""
         Me.cboEmployeeName.Text = ""
-        Me.txtTransferDate.Text = ""
+        Me.txtTransferDate.Value = Now
         Me.txtTransferReason.Text = ""
         Me.cboOriginalDepartment.Text = ""
         Me.cboTransferDepartment.Text = ""

@@ -111,7 +111,7 @@ Public Class frmRewardsPunishment
     Private Sub ClearAllInputBox()
         Me.cboEmployeeNumber.Text = ""
         Me.cboEmployeeName.Text = ""
-        Me.txtDate.Text = ""
+        Me.txtDate.Value = Now
         Me.txtReason.Text = ""
         Me.txtHow.Text = ""
         Me.txtOther.Text = ""

@@ -57,8 +57,8 @@ Partial Public Class frmTraining
         txtTrainingProvider.Text = ""
         txtTrainingContent.Text = ""
         txtTrainingMode.Text = ""
-        txtTrainingStartDate.Text = ""
-        txtTrainingStopDate.Text = ""
+        txtTrainingStartDate.Value = Now
+        txtTrainingStopDate.Value = Now
         txtTrainingFee.Text = ""
         txtOther.Text = ""
         ' Clears trainees left from a previously shown course.

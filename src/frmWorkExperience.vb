@@ -61,8 +61,8 @@ Public Class frmWorkExperience
     End Sub
 
     Private Sub ClearAllInputBox()
-        txtStartDate.Text = ""
-        txtEndDate.Text = ""
+        txtStartDate.Value = Now
+        txtEndDate.Value = Now
         txtCompany.Text = ""
         txtDepartment.Text = ""
         txtPosition.Text = ""

@@ -19,8 +19,13 @@ Public Class RecordListTests
                                        dialog.txtDate.Value = New Date(2024, 5, 1)
                                        dialog.txtReason.Text = "全勤"
                                        dialog.txtHow.Text = "奖金"
+                                       Ui.Answers.Enqueue(DialogResult.Yes)
                                        dialog.btnSave.PerformClick()
                                        Ui.Wait()
+                                       ' Continued, the emptied dialog shows today's date, the date it would save.
+                                       Assert.Equal(Now.Date, dialog.txtDate.Value.Date)
+                                       Assert.True(Ui.ShowsItsState(dialog.txtDate))
+                                       dialog.btnExit.PerformClick()
                                        Assert.Equal({"迟到", "全勤"}, Ui.Column(list.DataGridRewards, "奖惩事由"))
 
                                        Ui.InDialog(Of frmRewardsPunishment)(Sub(edit)

@@ -193,6 +193,20 @@ Public Module Ui
         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {args})
     End Sub
 
+    ' Whether the screen shows the control as it paints itself when asked to paint again.
+    Public Function ShowsItsState(ByVal control As Control) As Boolean
+        Dim screen As Func(Of Bitmap) = Function()
+                                            Wait()
+                                            Dim shot As New Bitmap(control.Width, control.Height)
+                                            Graphics.FromImage(shot).CopyFromScreen(control.PointToScreen(Point.Empty), Point.Empty, shot.Size)
+                                            Return shot
+                                        End Function
+        Dim before As Bitmap = screen()
+        control.Invalidate()
+        Dim after As Bitmap = screen()
+        Return Enumerable.Range(0, before.Width * before.Height).All(Function(i) before.GetPixel(i Mod before.Width, i \ before.Width) = after.GetPixel(i Mod before.Width, i \ before.Width))
+    End Function
+
     ' The window of that kind now shown, or Nothing.
     Public Function Shown(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso Not f.IsDisposed)
