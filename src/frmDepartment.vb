@@ -45,8 +45,9 @@ Public Class frmDepartment
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         On Error Resume Next
-        ' Save before the main window reloads its tree and grid, so they show the new list.
-        Call SaveDepartment()
+        ' Save before the main window reloads its tree and grid, so they show the new list. A
+        ' failed save keeps the window open.
+        If Not SaveDepartment() Then Exit Sub
         Call formMain.AddTreeViewNode()
         Call formMain.FillMainDataGrid()
         Me.Close()
@@ -64,7 +65,8 @@ Public Class frmDepartment
         Dim AnsModify
         Dim strDepartment As String, strSQL As String
         Dim cmd As IDbCommand
-        If lstDepartment.SelectedIndex > -1 Then
+        ' A name that is empty or already listed is not taken, as Add refuses it.
+        If lstDepartment.SelectedIndex > -1 And txtDepartment.Text <> "" And Not lstDepartment.Items.Contains(txtDepartment.Text) Then
             AnsModify = MsgBox("确定要修改该部门名称吗？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "提示")
             If AnsModify = MsgBoxResult.Yes Then
                 ' Keep the old name before the list item is overwritten, because the employee
@@ -75,7 +77,17 @@ Public Class frmDepartment
                 If AnsModify = MsgBoxResult.Yes Then
                     strSQL = "update Employee set Department='" & Replace(CStr(lstDepartment.Items.Item(lstDepartment.SelectedIndex)), "'", "''") & "' where Department='" & Replace(strDepartment, "'", "''") & "'"
                     cmd = CreateCommand(strSQL)
-                    cmd.ExecuteNonQuery()
+                    ' The table takes the new name at once too, as the employees have it, even if
+                    ' the window is then closed without its exit button. If the employees keep the
+                    ' old name, so does the list.
+                    If ExecuteCommand(cmd) Then
+                        cmd = CreateCommand("update Department set DepartmentName=? where DepartmentName=?")
+                        AddParameter(cmd, txtDepartment.Text)
+                        AddParameter(cmd, strDepartment)
+                        ExecuteCommand(cmd)
+                    Else
+                        lstDepartment.Items.Item(lstDepartment.SelectedIndex) = strDepartment
+                    End If
                 End If
             End If
         End If
@@ -90,6 +102,8 @@ Public Class frmDepartment
         strSQL = "select * from Department"
         cmd = CreateCommand(strSQL)
         dtr = cmd.ExecuteReader
+        ' A list that could not be read is not saved over the table: the window closes.
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         lstDepartment.Items.Clear()
         Do While dtr.Read
             lstDepartment.Items.Add(dtr("DepartmentName"))
@@ -97,23 +111,34 @@ Public Class frmDepartment
         dtr.Close()
     End Sub
 
-    Private Sub SaveDepartment()
+    Private Function SaveDepartment() As Boolean
         On Error Resume Next
         Dim N As Integer
         Dim strSQL As String
         Dim cmd As IDbCommand
+        ' The delete and the inserts are one transaction: if one fails, the table keeps the
+        ' departments it had.
+        Dim trans As IDbTransaction = conn.BeginTransaction()
         strSQL = "delete from Department "
         cmd = CreateCommand(strSQL)
+        cmd.Transaction = trans
         cmd.ExecuteNonQuery()
-        If lstDepartment.Items.Count = 0 Then Exit Sub
         For N = 0 To lstDepartment.Items.Count - 1
             ' The table is rebuilt from scratch, and N stores each department's position so the
             ' list order is kept. An empty list leaves the table empty.
             strSQL = "insert into Department values( '" & N & "','" & Replace(CStr(lstDepartment.Items.Item(N)), "'", "''") & "')"
             cmd = CreateCommand(strSQL)
+            cmd.Transaction = trans
             cmd.ExecuteNonQuery()
         Next
-    End Sub
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, 0, "错误提示")
+            trans.Rollback()
+            Exit Function
+        End If
+        trans.Commit()
+        Return True
+    End Function
 
     Private Sub ResetTextDepartment()
         txtDepartment.Text = ""

@@ -54,7 +54,8 @@ Public Class frmPosition
     '退出时保存入库
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         On Error Resume Next
-        SavePosition()
+        ' A failed save keeps the window open.
+        If Not SavePosition() Then Exit Sub
         formMain.FillMainDataGrid()
         Me.Close()
     End Sub
@@ -72,19 +73,30 @@ Public Class frmPosition
         Dim sOldPosition As String
         Dim sql As String
         Dim cmdPosition As IDbCommand
-        If lstPosition.SelectedIndex > -1 Then
+        ' A name that is empty or already listed is not taken, as Add refuses it.
+        If lstPosition.SelectedIndex > -1 And txtPosition.Text <> "" And Not lstPosition.Items.Contains(txtPosition.Text) Then
             If MsgBox("确定要修改该职位名称吗？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "提示") = MsgBoxResult.Yes Then
                 ' The old name must be read before the entry is overwritten, because the employee
                 ' update matches on it.
                 sOldPosition = lstPosition.Items(lstPosition.SelectedIndex)
-                ' The list entry is renamed even if the employee update below is declined.
+                ' The list entry is renamed even if the employee update below is declined, but not
+                ' if it fails.
                 lstPosition.Items(lstPosition.SelectedIndex) = txtPosition.Text
                 If MsgBox("是否自动修改相关员工的职位？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示") = MsgBoxResult.Yes Then
                     ' Doubling single quotes keeps names containing an apostrophe inside the SQL
                     ' string literals.
                     sql = "update Employee set thePosition='" & Replace(CStr(lstPosition.Items(lstPosition.SelectedIndex)), "'", "''") & "' where thePosition='" & Replace(sOldPosition, "'", "''") & "'"
                     cmdPosition = CreateCommand(sql)
-                    cmdPosition.ExecuteNonQuery()
+                    ' The table takes the new name at once too, as the employees have it, even if
+                    ' the window is then closed without its exit button.
+                    If ExecuteCommand(cmdPosition) Then
+                        cmdPosition = CreateCommand("update ePosition set PositionName=? where PositionName=?")
+                        AddParameter(cmdPosition, txtPosition.Text)
+                        AddParameter(cmdPosition, sOldPosition)
+                        ExecuteCommand(cmdPosition)
+                    Else
+                        lstPosition.Items(lstPosition.SelectedIndex) = sOldPosition
+                    End If
                 End If
             End If
         End If
@@ -98,6 +110,8 @@ Public Class frmPosition
         sql = "select * from ePosition"
         cmdPosition = CreateCommand(sql)
         Dim objReader As IDataReader = cmdPosition.ExecuteReader
+        ' A list that could not be read is not saved over the table: the window closes.
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         ' Clearing first keeps a reload from duplicating entries.
         lstPosition.Items.Clear()
         Do While objReader.Read
@@ -106,14 +120,18 @@ Public Class frmPosition
         objReader.Close()
     End Sub
 
-    Private Sub SavePosition()
+    Private Function SavePosition() As Boolean
         On Error Resume Next
         Dim sql As String
         Dim i As Integer
         Dim cmdPosition As System.Data.IDbCommand
         ' The table is emptied and rebuilt from the list, so an empty list leaves ePosition empty.
+        ' The delete and the inserts are one transaction: if one fails, the table keeps the
+        ' positions it had.
+        Dim trans As IDbTransaction = conn.BeginTransaction()
         sql = "delete from ePosition"
         cmdPosition = CreateCommand(sql)
+        cmdPosition.Transaction = trans
         cmdPosition.ExecuteNonQuery()
         If lstPosition.Items.Count <> 0 Then
             For i = 0 To lstPosition.Items.Count - 1
@@ -121,10 +139,18 @@ Public Class frmPosition
                 ' items save as 0, 1, 2.
                 sql = "insert into ePosition values( '" & i & "','" & Replace(CStr(lstPosition.Items(i)), "'", "''") & "')"
                 cmdPosition = CreateCommand(sql)
+                cmdPosition.Transaction = trans
                 cmdPosition.ExecuteNonQuery()
             Next i
         End If
-    End Sub
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, 0, "错误提示")
+            trans.Rollback()
+            Exit Function
+        End If
+        trans.Commit()
+        Return True
+    End Function
 
     Private Sub ResetTextPosition()
         txtPosition.Text = ""

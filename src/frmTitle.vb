@@ -43,8 +43,9 @@ Public Class frmTitle
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         On Error Resume Next
-        ' Saving comes before the grid refresh so the main window sees the new titles.
-        SaveTitle()
+        ' Saving comes before the grid refresh so the main window sees the new titles. A failed
+        ' save keeps the window open.
+        If Not SaveTitle() Then Exit Sub
         formMain.FillMainDataGrid()
         Me.Close()
     End Sub
@@ -58,7 +59,8 @@ Public Class frmTitle
 
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
         On Error Resume Next
-        If lstTitle.SelectedIndex > -1 Then
+        ' A name that is empty or already listed is not taken, as Add refuses it.
+        If lstTitle.SelectedIndex > -1 And txtTitle.Text <> "" And Not lstTitle.Items.Contains(txtTitle.Text) Then
             If MsgBox("确定要修改职称的名称吗？", vbYesNo + vbExclamation, "提示") = vbYes Then
                 Dim strOldTitle As String
                 Dim strCmdSql As String
@@ -69,9 +71,18 @@ Public Class frmTitle
                 If MsgBox("是否自动修改相关员工的职称？", vbYesNo + vbQuestion, "提示") = vbYes Then
                     strCmdSql = "update Employee set theTitle='" & Replace(CStr(lstTitle.Items.Item(lstTitle.SelectedIndex)), "'", "''") & "' where theTitle='" & Replace(strOldTitle, "'", "''") & "'"
                     Dim icmd2 As IDbCommand
-                    ' Employee rows change at once, while the Title table is only written on exit.
+                    ' Employee rows change at once, and so does the title in its table, even if the
+                    ' window is then closed without its exit button. If the employees keep the old
+                    ' name, so does the list.
                     icmd2 = CreateCommand(strCmdSql)
-                    icmd2.ExecuteNonQuery()
+                    If ExecuteCommand(icmd2) Then
+                        icmd2 = CreateCommand("update Title set TitleName=? where TitleName=?")
+                        AddParameter(icmd2, txtTitle.Text)
+                        AddParameter(icmd2, strOldTitle)
+                        ExecuteCommand(icmd2)
+                    Else
+                        lstTitle.Items.Item(lstTitle.SelectedIndex) = strOldTitle
+                    End If
                 End If
             End If
         End If
@@ -82,6 +93,8 @@ Public Class frmTitle
         Dim strCmdSql As String = "select * from Title"
         Dim cmd1 As IDbCommand = CreateCommand(strCmdSql)
         Dim odr1 As IDataReader = cmd1.ExecuteReader()
+        ' A list that could not be read is not saved over the table: the window closes.
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         lstTitle.Items.Clear()
         While odr1.Read() = True
             lstTitle.Items.Add(odr1.Item("TitleName"))
@@ -89,22 +102,32 @@ Public Class frmTitle
         odr1.Close()
     End Sub
 
-    Private Sub SaveTitle()
+    Private Function SaveTitle() As Boolean
         On Error Resume Next
         Dim strCmdSql As String = "delete from Title "
         Dim cmd As IDbCommand = CreateCommand(strCmdSql)
         Dim intIndex As Integer
 
         ' The whole table is cleared and rewritten, so the stored order is the list order, with
-        ' each position saved in the first column. An empty list leaves the table empty.
+        ' each position saved in the first column. An empty list leaves the table empty. The
+        ' delete and the inserts are one transaction: if one fails, the table keeps its titles.
+        Dim trans As IDbTransaction = conn.BeginTransaction()
+        cmd.Transaction = trans
         cmd.ExecuteNonQuery()
-        If lstTitle.Items.Count = 0 Then Exit Sub
         For intIndex = 0 To lstTitle.Items.Count - 1
             strCmdSql = "insert into Title values( '" & CType(intIndex, String) & "','" & Replace(CType(lstTitle.Items.Item(intIndex), String), "'", "''") & "')"
             cmd = CreateCommand(strCmdSql)
+            cmd.Transaction = trans
             cmd.ExecuteNonQuery()
         Next
-    End Sub
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, 0, "错误提示")
+            trans.Rollback()
+            Exit Function
+        End If
+        trans.Commit()
+        Return True
+    End Function
 
     Private Sub ResetTextTitle()
         txtTitle.Text = ""

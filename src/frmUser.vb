@@ -23,8 +23,7 @@ Public Class frmUser
         Call FillUserList()
     End Sub
     Public Sub FillUserList()
-        ' Errors are swallowed here, so a failed query shows no message and the list may stay
-        ' empty.
+        ' A failed query is shown, and the list stays empty.
         On Error Resume Next
         Dim Sql As String
         Dim Cmd As IDbCommand
@@ -32,6 +31,7 @@ Public Class frmUser
         Sql = "select * from UserList"
         Cmd = CreateCommand(Sql)
         r = Cmd.ExecuteReader
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         cboUserName.Items.Clear()
         Do While r.Read
             cboUserName.Items.Add(r("UserName"))
@@ -41,8 +41,9 @@ Public Class frmUser
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         On Error Resume Next
-        ' The combo box is editable, so this tests the typed text, not only a listed name.
-        If cboUserName.Text = "Admin" Then
+        ' The combo box is editable, so this tests the typed text, not only a listed name, in any
+        ' letter case, as the database matches names.
+        If LCase(cboUserName.Text) = "admin" Then
             MsgBox("管理员账号 Admin 不能被删除!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "提示")
             Exit Sub
         End If
@@ -53,7 +54,7 @@ Public Class frmUser
             ' becomes 'O''Neil'.
             Sql = "delete * from UserList where UserName='" & Replace(cboUserName.Text, "'", "''") & "'"
             Cmd = CreateCommand(Sql)
-            Cmd.ExecuteNonQuery()
+            If Not ExecuteCommand(Cmd) Then Exit Sub
             MsgBox("用户 " & cboUserName.Text & " 已被删除!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "删除")
             ' Clear first, then reload, so the deleted name no longer shows.
             cboUserName.Text = ""
@@ -70,7 +71,7 @@ Public Class frmUser
             Dim Cmd As IDbCommand
             Sql = "update UserList set ePassword='' where UserName='" & Replace(Trim(cboUserName.Text), "'", "''") & "'"
             Cmd = CreateCommand(Sql)
-            Cmd.ExecuteNonQuery()
+            If Not ExecuteCommand(Cmd) Then Exit Sub
             MsgBox("用户 " & cboUserName.Text & " 的密码已被清空!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "提示")
         Else
             MsgBox("请选择要清空密码的用户名", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "提示")

@@ -27,7 +27,20 @@ Module modDatabase
         conn = jetConn
         conn.ConnectionString = connStr
         conn.Open()
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示")
     End Sub
+
+    ' Runs a command that writes to the database. A failure is shown and False returned, so the
+    ' caller does not go on as if it was saved.
+    Public Function ExecuteCommand(ByVal cmd As IDbCommand) As Boolean
+        Try
+            cmd.ExecuteNonQuery()
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "错误提示")
+            Return False
+        End Try
+    End Function
 
     Public Sub CloseDatabase()
         On Error Resume Next

@@ -71,4 +71,16 @@ Public Class LoginTests
                    Assert.False(login.Visible)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ADatabaseThatCannotBeOpenedIsSaidSo()
+        Ui.Run(Sub()
+                   CloseDatabase()
+                   System.IO.File.Delete(System.IO.Path.Combine(Application.StartupPath, "NORROLIA.mdb"))
+                   Ui.When(Function() formSoftwareRegister.Visible, Sub() formSoftwareRegister.btnExit.PerformClick())
+                   Dim login As New frmLogin
+                   login.ShowDialog()
+                   Assert.Contains("Unable to open the database", Ui.Messages.First())
+               End Sub)
+    End Sub
 End Class

@@ -1,4 +1,5 @@
 Imports System.Linq
+Imports System.Collections.Generic
 
 Public Class SettingsTests
     Private Shared Function Names(ByVal table As String, ByVal column As String) As String()
@@ -82,6 +83,62 @@ Public Class SettingsTests
                                        Assert.Equal({"助理工程师", "高级工程师"}, Names("Title", "TitleName"))
                                        Assert.Equal({"总经理", "高级工程师"}, Ui.Sql("select thePosition,theTitle from Employee").Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
                                        Assert.Equal({"总经理"}, Ui.Column(formMain.DataGridEmployee, "职位"))
+                                   End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARenameReachesTheTableAtOnceAFailedSaveKeepsTheTablesAndAnUnreadListClosesItsWindow()
+        Ui.Run(Sub()
+                   Ui.Sql("insert into Department values('0','研发部');insert into ePosition values('0','经理');insert into Title values('0','工程师')")
+                   Ui.AddEmployee("E1", "甲", "研发部")
+                   Dim stillShown As New List(Of Boolean)
+                   Ui.InMainWindow(Sub()
+                                       Ui.InDialog(Of frmDepartment)(Sub(d)
+                                                                         d.lstDepartment.SelectedIndex = 0
+                                                                         d.txtDepartment.Text = "技术部"
+                                                                         Ui.Answers.Enqueue(DialogResult.Yes)
+                                                                         Ui.Answers.Enqueue(DialogResult.Yes)
+                                                                         d.btnModify.PerformClick()
+                                                                         d.Close()
+                                                                     End Sub)
+                                       formMain.mnuDepartment.PerformClick()
+                                       Ui.Wait()
+                                       Assert.Equal({"技术部"}, Names("Department", "DepartmentName"))
+                                       Assert.Equal("技术部", Ui.Sql("select Department from Employee").Rows(0)(0))
+
+                                       Ui.Refuse("Department", "insert")
+                                       Ui.Refuse("ePosition", "insert")
+                                       Ui.Refuse("Title", "insert")
+                                       Ui.InDialog(Of frmDepartment)(Sub(d)
+                                                                         d.btnExit.PerformClick()
+                                                                         stillShown.Add(d.Visible)
+                                                                         d.Close()
+                                                                     End Sub)
+                                       formMain.mnuDepartment.PerformClick()
+                                       Ui.InDialog(Of frmPosition)(Sub(p)
+                                                                       p.btnExit.PerformClick()
+                                                                       stillShown.Add(p.Visible)
+                                                                       p.Close()
+                                                                   End Sub)
+                                       formMain.mnuPosition.PerformClick()
+                                       Ui.InDialog(Of frmTitle)(Sub(t)
+                                                                    t.btnExit.PerformClick()
+                                                                    stillShown.Add(t.Visible)
+                                                                    t.Close()
+                                                                End Sub)
+                                       formMain.mnuTitle.PerformClick()
+                                       Ui.Wait()
+                                       Assert.Equal({True, True, True}, stillShown.ToArray())
+                                       Assert.Equal(3, Ui.Messages.Where(Function(m) m.Contains("refused")).Count())
+                                       Assert.Equal({"技术部"}, Names("Department", "DepartmentName"))
+                                       Assert.Equal({"经理"}, Names("ePosition", "PositionName"))
+                                       Assert.Equal({"工程师"}, Names("Title", "TitleName"))
+
+                                       Ui.Sql("alter table ePosition rename to Gone")
+                                       formMain.mnuPosition.PerformClick()
+                                       Assert.Contains("ePosition", Ui.Messages.Last())
+                                       Assert.Null(Ui.Shown(Of frmPosition)())
                                    End Sub)
                End Sub)
     End Sub

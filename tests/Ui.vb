@@ -172,6 +172,13 @@ Public Module Ui
         Return table
     End Function
 
+    ' Makes the database refuse those writes to the table, as a locked or failing database does.
+    Public Sub Refuse(ByVal table As String, ByVal ParamArray actions() As String)
+        For Each action As String In actions
+            Sql("create trigger refuse_" & action & "_" & table & " before " & action & " on " & table & " begin select raise(abort,'refused'); end")
+        Next
+    End Sub
+
     ' The rows of the sheet the last export wrote (BookN.txt with the highest N).
     Public Function LastBook() As String()()
         Dim books = Directory.GetFiles(Directory.GetCurrentDirectory(), "Book*.txt").OrderBy(Function(f) CInt(Path.GetFileNameWithoutExtension(f).Substring(4)))

@@ -61,4 +61,30 @@ Public Class UserTests
                                    End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AdminInAnyCaseIsKeptAndFailuresAreShownNotReportedAsDone()
+        Ui.Run(Sub()
+                   Ui.Sql("insert into UserList values('张三','secret')")
+                   Ui.Refuse("UserList", "update", "delete")
+                   Ui.InMainWindow(Sub()
+                                       formMain.mnuUser.PerformClick()
+                                       Ui.Wait()
+                                       Dim userForm As frmUser = formUser
+                                       userForm.cboUserName.Text = "ADMIN"
+                                       userForm.btnDelete.PerformClick()
+                                       Assert.Equal("管理员账号 Admin 不能被删除!", Ui.Messages.Last())
+                                       userForm.cboUserName.Text = "张三"
+                                       userForm.btnDelete.PerformClick()
+                                       Assert.Contains("refused", Ui.Messages.Last())
+                                       userForm.btnDeletePWD.PerformClick()
+                                       Assert.Contains("refused", Ui.Messages.Last())
+                                       Assert.Equal({"Admin", "张三"}, Users())
+                                       Assert.Equal(3, Ui.Messages.Count)
+                                       Ui.Sql("alter table UserList rename to Gone")
+                                       userForm.FillUserList()
+                                       Assert.Contains("UserList", Ui.Messages.Last())
+                                   End Sub)
+               End Sub)
+    End Sub
 End Class
