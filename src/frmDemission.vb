@@ -61,12 +61,12 @@ Public Class frmDemission
             ' the picker's Value, formatted by the current culture's short date pattern.
             sqlSQL = "insert into Demission(EmployeeNumber,pName,DemissionDate,DemissionReason,Other) values('" & IIf(cboEmployeeNumber.Text = "", Space(1), SqlText(cboEmployeeNumber.Text)) & "','" & IIf(cboEmployeeName.Text = "", Space(1), SqlText(cboEmployeeName.Text)) & "','" & txtDemissionDate.Value.ToShortDateString() & "','" & IIf(cboDemissionReason.Text = "", Space(1), SqlText(cboDemissionReason.Text)) & "','" & IIf(txtOther.Text = "", Space(1), SqlText(txtOther.Text)) & "')"
             cmdSQL = CreateCommand(sqlSQL)
-            cmdSQL.ExecuteNonQuery()
+            If Not ExecuteCommand(cmdSQL) Then Exit Sub
             ' Marks the employee as departed by matching eNumber against the typed employee
-            ' number. Under On Error Resume Next this runs even if the insert failed.
+            ' number, once the insert is saved.
             sqlSQL = "update Employee set Status='离职' where eNumber='" & SqlText(cboEmployeeNumber.Text) & "'"
             cmdSQL = CreateCommand(sqlSQL)
-            cmdSQL.ExecuteNonQuery()
+            If Not ExecuteCommand(cmdSQL) Then Exit Sub
 
             Response = MsgBox("添加成功！ 是否需要继续添加 ?", MsgBoxStyle.YesNo, "提示")
 
@@ -81,7 +81,7 @@ Public Class frmDemission
             ' itself can be edited.
             sqlSQL = "update Demission set EmployeeNumber='" & IIf(cboEmployeeNumber.Text = "", Space(1), SqlText(cboEmployeeNumber.Text)) & "',pName='" & IIf(cboEmployeeName.Text = "", Space(1), SqlText(cboEmployeeName.Text)) & "',DemissionDate='" & txtDemissionDate.Value.ToShortDateString() & "',DemissionReason='" & IIf(cboDemissionReason.Text = "", Space(1), SqlText(cboDemissionReason.Text)) & "',Other='" & IIf(txtOther.Text = "", Space(1), SqlText(txtOther.Text)) & "' where DemissionKeyIndex=" & gDemissionStructure.iKeyIndex
             cmdSQL = CreateCommand(sqlSQL)
-            cmdSQL.ExecuteNonQuery()
+            If Not ExecuteCommand(cmdSQL) Then Exit Sub
             MsgBox("修改成功!", MsgBoxStyle.Information, "修改")
             Me.Dispose()
         End If
@@ -110,6 +110,8 @@ Public Class frmDemission
     Private Sub cboEmployeeName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboEmployeeName.SelectedIndexChanged
 
         Dim x As Integer
+        ' The number already chosen stays when it is this name's, as two employees may share a name.
+        If cboEmployeeNumber.SelectedIndex > -1 AndAlso cboEmployeeName.Text = nowEmployeeNumberName(cboEmployeeNumber.SelectedIndex).strEmployeeName Then Exit Sub
 
         For x = 0 To nowEmployeeNumberName.Length - 1
             If cboEmployeeName.Text = nowEmployeeNumberName(x).strEmployeeName Then

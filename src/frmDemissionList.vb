@@ -42,7 +42,7 @@ Public Class frmDemissionList
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         EmployeeDemissionStatus = AddUpdateBrowseEmployee.AddEmployee
         ' The dialog is reused unless it has been disposed.
-        If formDemission Is Nothing Or formDemission.IsDisposed Then
+        If formDemission Is Nothing OrElse formDemission.IsDisposed Then
             formDemission = New frmDemission
         End If
         ' The buttons stay disabled after the dialog closes until EnableButton is called from
@@ -63,7 +63,7 @@ Public Class frmDemissionList
             GetDemissionRecord(DataGridDemission.Item(MyHitInfo.Row, 0))
             ' The status is set after gDemissionStructure is loaded and before the dialog opens.
             EmployeeDemissionStatus = AddUpdateBrowseEmployee.UpdateEmployee
-            If formDemission Is Nothing Or formDemission.IsDisposed Then
+            If formDemission Is Nothing OrElse formDemission.IsDisposed Then
                 formDemission = New frmDemission
             End If
             DisableButton()
@@ -150,7 +150,7 @@ Public Class frmDemissionList
                 If MsgBox("确定要删除该记录吗?", 16 + 4, "提示") = MsgBoxResult.Yes Then
                     strSQL = "delete * from Demission" & " where DemissionKeyIndex=" & DataGridDemission.Item(i, 0)
                     dbCommand = CreateCommand(strSQL)
-                    dbCommand.ExecuteNonQuery()
+                    If Not ExecuteCommand(dbCommand) Then Exit Sub
                     FillDataGridDemission()
                     MsgBox("该记录已被删除!", 16 + 32, "删除")
                     Exit Sub
@@ -216,7 +216,7 @@ Public Class frmDemissionList
         xlApp.Cells(1, iTotalField) = "备注"
         ' Set before the progress form is shown; it is advanced once per exported row.
         iProgressMax = dsEmployee.Tables("Table").Rows.Count
-        If formProgress Is Nothing Or formProgress.IsDisposed Then
+        If formProgress Is Nothing OrElse formProgress.IsDisposed Then
             formProgress = New frmProgress
         End If
         formProgress.Show()
@@ -236,6 +236,7 @@ Public Class frmDemissionList
         Next
         formProgress.Close()
         ' This message appears before the sheet is formatted and before Excel is made visible.
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", 64, "提示")
 
         With xlSheet

@@ -208,7 +208,7 @@ Partial Public Class frmEmployee
         ' The status is set before Show, so the add mode is in place when the shared form is
         ' shown, whether it is newly created or reused.
         EmployeeSocietyRelationStatus = AddUpdateBrowseEmployee.AddEmployee
-        If formSocialRelation Is Nothing Or formSocialRelation.IsDisposed Then
+        If formSocialRelation Is Nothing OrElse formSocialRelation.IsDisposed Then
             formSocialRelation = New frmSocialRelation
         End If
         formSocialRelation.Show()
@@ -451,7 +451,7 @@ Partial Public Class frmEmployee
             End If
 
             EmployeeSocietyRelationStatus = AddUpdateBrowseEmployee.UpdateEmployee
-            If formSocialRelation Is Nothing Or formSocialRelation.IsDisposed Then
+            If formSocialRelation Is Nothing OrElse formSocialRelation.IsDisposed Then
                 formSocialRelation = New frmSocialRelation
             End If
             formSocialRelation.Show()
@@ -476,7 +476,7 @@ Partial Public Class frmEmployee
 
                     strSQL = "delete * from SocietyRelation where KeyIndex=" & DataGridSocietyRelation.Item(i, 0)
                     CN = CreateCommand(strSQL)
-                    CN.ExecuteNonQuery()
+                    If Not ExecuteCommand(CN) Then Exit Sub
 
                     FillSocietyRelationDataGrid()
 
@@ -525,7 +525,7 @@ Partial Public Class frmEmployee
             End If
 
             EmployeeExperienceStatus = AddUpdateBrowseEmployee.UpdateEmployee
-            If formWorkExperience Is Nothing Or formWorkExperience.IsDisposed Then
+            If formWorkExperience Is Nothing OrElse formWorkExperience.IsDisposed Then
                 formWorkExperience = New frmWorkExperience
             End If
             formWorkExperience.Show()
@@ -546,7 +546,7 @@ Partial Public Class frmEmployee
 
         ' Same as the relation add: the mode is set before the form is shown or reused.
         EmployeeExperienceStatus = AddUpdateBrowseEmployee.AddEmployee
-        If formWorkExperience Is Nothing Or formWorkExperience.IsDisposed Then
+        If formWorkExperience Is Nothing OrElse formWorkExperience.IsDisposed Then
             formWorkExperience = New frmWorkExperience
         End If
         formWorkExperience.Show()
@@ -571,7 +571,7 @@ Partial Public Class frmEmployee
 
                     strSQL = "delete * from WorkExperience where ExperienceKeyIndex=" & DataGridExperience.Item(i, 0)
                     CN = CreateCommand(strSQL)
-                    CN.ExecuteNonQuery()
+                    If Not ExecuteCommand(CN) Then Exit Sub
 
                     FillExperienceDataGrid()
 

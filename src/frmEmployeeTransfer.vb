@@ -106,7 +106,7 @@ Public Class frmEmployeeTransfer
 
             cmdInsertTransfer = CreateCommand(strSqlInsertTransfer)
             ' The transfer list is refreshed only after the insert has run.
-            cmdInsertTransfer.ExecuteNonQuery()
+            If Not ExecuteCommand(cmdInsertTransfer) Then Exit Sub
 
             '--- 重新显示所有的员工调动记录 ---
 
@@ -139,7 +139,7 @@ Public Class frmEmployeeTransfer
             ' Only the row whose TransferKeyIndex equals the key held in
             ' gEmployeeTransferStructure is changed. Every column is rewritten from the form.
             cmdInsertTransfer = CreateCommand(strSqlInsertTransfer)
-            cmdInsertTransfer.ExecuteNonQuery()
+            If Not ExecuteCommand(cmdInsertTransfer) Then Exit Sub
 
             '--- 重新显示所有的员工调动记录 ---
             Call formEmployeeTransferList.FillDataGridTransfer()
@@ -225,6 +225,8 @@ Public Class frmEmployeeTransfer
 
         '--- 员工姓名改变的时候自动改变所选择的员工姓名对应的员工编号。
         Dim i As Integer
+        ' The number already chosen stays when it is this name's, as two employees may share a name.
+        If cboEmployeeNumber.SelectedIndex > -1 AndAlso cboEmployeeName.Text = nowEmployeeNumberName(cboEmployeeNumber.SelectedIndex).strEmployeeName Then Exit Sub
         ' There is no early exit, so when several employees share a name the last match sets the
         ' number.
         For i = 0 To nowEmployeeNumberName.Length - 1

@@ -38,7 +38,7 @@ Public Class frmEmployeeTransferList
         On Error Resume Next
         EmployeeTransferStatus = AddUpdateBrowseEmployee.AddEmployee
         ' The dialog form is reused across opens and is rebuilt only after it has been disposed.
-        If Me.formEmployeeTransfer Is Nothing Or Me.formEmployeeTransfer.IsDisposed Then
+        If Me.formEmployeeTransfer Is Nothing OrElse Me.formEmployeeTransfer.IsDisposed Then
             Me.formEmployeeTransfer = New frmEmployeeTransfer
         End If
         ' The buttons stay disabled after the dialog closes; this class never calls EnableButton.
@@ -55,7 +55,7 @@ Public Class frmEmployeeTransferList
             ' The status and the record are set before the dialog opens.
             EmployeeTransferStatus = AddUpdateBrowseEmployee.UpdateEmployee
             GetTransferRecord(DataGridTransfer(hti.Row, 0))
-            If Me.formEmployeeTransfer Is Nothing Or Me.formEmployeeTransfer.IsDisposed Then
+            If Me.formEmployeeTransfer Is Nothing OrElse Me.formEmployeeTransfer.IsDisposed Then
                 Me.formEmployeeTransfer = New frmEmployeeTransfer
             End If
             DisableButton()
@@ -134,7 +134,7 @@ Public Class frmEmployeeTransferList
                 If MsgBox("确定要删除该记录吗?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "提示") = MsgBoxResult.Yes Then
                     strdelete = "delete * from EmployeeTransfer where TransferKeyIndex=" & DataGridTransfer(i, 0)
                     myCommand = CreateCommand(strdelete)
-                    myCommand.ExecuteNonQuery()
+                    If Not ExecuteCommand(myCommand) Then Exit Sub
                     ' The grid is rebound here, which changes iTransferCount and the row indexes,
                     ' so the loop must stop right after.
                     FillDataGridTransfer()
@@ -205,7 +205,7 @@ Public Class frmEmployeeTransferList
         ' iProgressMax must be set before the progress form is shown, to the number of rows
         ' exported.
         iProgressMax = myDataset.Tables("Table").Rows.Count
-        If formProgress Is Nothing Or formProgress.IsDisposed Then
+        If formProgress Is Nothing OrElse formProgress.IsDisposed Then
             formProgress = New frmProgress
         End If
         formProgress.Show()
@@ -222,6 +222,7 @@ Public Class frmEmployeeTransferList
         Next
         formProgress.Close()
         ' The message appears before the formatting below is applied.
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information, "提示")
         With xlsMSheet
             ' Only the header row gets the font; the borders cover the header and all data rows.

@@ -174,6 +174,7 @@ Public Class frmJoinYears
         Next
         k = k + 1
         oExcel.Cells(k, j) = iJoinYearsAllEmployeeCount
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly, "提示")
         With objSheet
 

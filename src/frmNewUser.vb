@@ -15,7 +15,7 @@ Public Class frmNewUser
         cmd = CreateCommand("insert into UserList(UserName,ePassword) values(?,?)")
         AddParameter(cmd, txtUserName.Text)
         AddParameter(cmd, txtPassword.Text)
-        cmd.ExecuteNonQuery()
+        If Not ExecuteCommand(cmd) Then Exit Sub
         MsgBox("用户 " & txtUserName.Text & " 已添加!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "提示")
         Me.Close()
     End Sub

@@ -63,7 +63,7 @@ Public Class frmRewardsPunishment
                         & IIf(Me.txtHow.Text = "", Space(1), Replace(Me.txtHow.Text, "'", "''")) & "','" _
                         & IIf(Me.txtOther.Text = "", Space(1), Replace(Me.txtOther.Text, "'", "''")) & "')"
             iCommand = CreateCommand(SQL)
-            iCommand.ExecuteNonQuery()
+            If Not ExecuteCommand(iCommand) Then Exit Sub
             ' The list is refreshed before the prompt, so the new row is visible while the user
             ' decides.
             formRewardsPunishmentList.FillDataGridRewards()
@@ -89,7 +89,7 @@ Public Class frmRewardsPunishment
                         & gRewardsStructure.iKeyIndex
 
             iCommand = CreateCommand(SQL)
-            iCommand.ExecuteNonQuery()
+            If Not ExecuteCommand(iCommand) Then Exit Sub
             formRewardsPunishmentList.FillDataGridRewards()
 
             MsgBox("修改成功!", 64, "修改奖惩记录")
@@ -143,6 +143,8 @@ Public Class frmRewardsPunishment
     Private Sub cboEmployeeName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboEmployeeName.SelectedIndexChanged
         On Error Resume Next
         Dim iCount As Integer
+        ' The number already chosen stays when it is this name's, as two employees may share a name.
+        If cboEmployeeNumber.SelectedIndex > -1 AndAlso cboEmployeeName.Text = nowEmployeeNumberName(cboEmployeeNumber.SelectedIndex).strEmployeeName Then Exit Sub
 
         For iCount = 0 To nowEmployeeNumberName.Length - 1
             ' With duplicate names, the number of the last matching entry wins.

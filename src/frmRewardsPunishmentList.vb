@@ -49,7 +49,7 @@ Public Class frmRewardsPunishmentList
         On Error Resume Next
         EmployeeRewardsStatus = AddUpdateBrowseEmployee.AddEmployee
         ' A disposed form cannot be shown again, so a new instance replaces it.
-        If formRewardsPunishment Is Nothing Or formRewardsPunishment.IsDisposed Then
+        If formRewardsPunishment Is Nothing OrElse formRewardsPunishment.IsDisposed Then
             formRewardsPunishment = New frmRewardsPunishment
         End If
         ' Buttons stay disabled until EnableButton is called; nothing in this class calls it.
@@ -135,7 +135,7 @@ Public Class frmRewardsPunishmentList
             GetRewardsRecord(DataGridRewards.Item(dgtHitTest.Row, 0))
             EmployeeRewardsStatus = AddUpdateBrowseEmployee.UpdateEmployee
 
-            If formRewardsPunishment Is Nothing Or formRewardsPunishment.IsDisposed Then
+            If formRewardsPunishment Is Nothing OrElse formRewardsPunishment.IsDisposed Then
                 formRewardsPunishment = New frmRewardsPunishment
             End If
             DisableButton()
@@ -242,7 +242,7 @@ Public Class frmRewardsPunishmentList
                     strSql = "delete * from RewardsPunishment where RewardsKeyIndex=" & _
                     DataGridRewards.Item(iLoop, 0)
                     myCmd = CreateCommand(strSql)
-                    myCmd.ExecuteNonQuery()
+                    If Not ExecuteCommand(myCmd) Then Exit Sub
 
                     FillDataGridRewards()
                     MsgBox("该奖惩记录已被删除!", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "删除")
@@ -319,7 +319,7 @@ Public Class frmRewardsPunishmentList
         ' Set to the exported row count; UpdateProgress is called once per row below.
         iProgressMax = dsRewards.Tables("Table").Rows.Count
 
-        If formProgress Is Nothing Or formProgress.IsDisposed Then
+        If formProgress Is Nothing OrElse formProgress.IsDisposed Then
             formProgress = New frmProgress
         End If
         formProgress.Show()
@@ -336,6 +336,7 @@ Public Class frmRewardsPunishmentList
             formProgress.UpdateProgress()
         Next
         formProgress.Close()
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "提示")
         With iExcelWorkSheet
             .Range(.Cells(1, 1), .Cells(1, iCon)).Font.Name = "黑体"

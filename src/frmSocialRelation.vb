@@ -27,7 +27,7 @@ Public Class frmSocialRelation
 			' Parameters are added in the same order as the placeholders in the SQL text, because
 			' providers that bind by position ignore the names.
 			AddRelationParameters(mCommand)
-			mCommand.ExecuteNonQuery()
+			If Not ExecuteCommand(mCommand) Then Exit Sub
 			formEmployee.FillSocietyRelationDataGrid()
 			If MsgBox("添加成功！ 是否需要继续添加 ?", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
 				' The form stays in add mode, so the next save inserts another row for the same
@@ -42,7 +42,7 @@ Public Class frmSocialRelation
 			AddRelationParameters(mCommand)
 			' KeyIndex is added last because its placeholder comes last in the update text.
 			AddParameter(mCommand, "@KeyIndex", gEmployeeSocietyRelationStructure.iKeyIndex)
-			mCommand.ExecuteNonQuery()
+			If Not ExecuteCommand(mCommand) Then Exit Sub
 			formEmployee.FillSocietyRelationDataGrid()
 			MsgBox("修改成功!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "修改")
 			Close()

@@ -657,6 +657,7 @@ Public Class frmStatChart
 
         ' The message appears before formatting, and Excel is made visible only after it is
         ' dismissed.
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -744,6 +745,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iUnMarriedNumber + iMarriedNumber + iDivorceNumber + iLostLoverNumber
 
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -905,6 +907,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = K
 
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -991,6 +994,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = K
 
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -1043,6 +1047,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iAllDepartmentEmployee
 
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -1094,6 +1099,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iAllPositionEmployee
 
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -1145,6 +1151,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iAllTitleEmployee
 
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet

@@ -52,6 +52,8 @@ Public Class frmTrainee
     Private Sub cboEmployeeName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboEmployeeName.SelectedIndexChanged
         On Error Resume Next
         Dim i As Integer
+        ' The number already chosen stays when it is this name's, as two employees may share a name.
+        If cboEmployeeNumber.SelectedIndex > -1 AndAlso cboEmployeeName.Text = nowEmployeeNumberName(cboEmployeeNumber.SelectedIndex).strEmployeeName Then Exit Sub
 
         ' With duplicate names the last matching employee's number is used.
         For i = 0 To UBound(nowEmployeeNumberName)
@@ -79,7 +81,7 @@ Public Class frmTrainee
                     "'" & IIf(txtTrainingFee.Text = "", Space(1), Replace(txtTrainingFee.Text, "'", "''")) & "'" & "," & _
                     "'" & IIf(txtOther.Text = "", Space(1), Replace(txtOther.Text, "'", "''")) & "'" & ")"
         cmd = CreateCommand(strSqlCmd)
-        cmd.ExecuteNonQuery()
+        If Not ExecuteCommand(cmd) Then Exit Sub
         ' Refreshes the course's trainee list on the parent form so the new row shows before the
         ' user decides whether to add another.
         formTraining.FillDataGridTrainee()

@@ -30,7 +30,7 @@ Partial Public Class frmTraining
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error Resume Next
         If EmployeeTrainingStatus = AddUpdateBrowseEmployee.AddEmployee Then
-            SaveTrainingInfo()
+            If Not SaveTrainingInfo() Then Exit Sub
             ' The list is refreshed before asking, so the new course appears whichever answer is
             ' given.
             formTrainingList.FillDataGridTraining()
@@ -44,7 +44,7 @@ Partial Public Class frmTraining
             Exit Sub
         End If
         If EmployeeTrainingStatus = AddUpdateBrowseEmployee.UpdateEmployee Then
-            UpdateTrainingInfo()
+            If Not UpdateTrainingInfo() Then Exit Sub
             MsgBox("修改成功!", MsgBoxStyle.Information, "修改")
             Me.Dispose()
             ' Runs after Dispose because formTrainingList is a separate form.
@@ -82,11 +82,13 @@ Partial Public Class frmTraining
         If EmployeeTrainingStatus = AddUpdateBrowseEmployee.AddEmployee Then
             ' Trainees need a stored course row, so a new course is inserted first. Switching to
             ' update mode makes later saves update that row instead of inserting a duplicate.
-            SaveTrainingInfo()
+            ' Its key is looked up by the name as the insert stores it (one space for none); in
+            ' update mode the key is the course's already.
+            If Not SaveTrainingInfo() Then Exit Sub
             EmployeeTrainingStatus = AddUpdateBrowseEmployee.UpdateEmployee
+            GetTrainingKeyIndex(IIf(txtTrainingName.Text = "", Space(1), txtTrainingName.Text))
         End If
-        GetTrainingKeyIndex(txtTrainingName.Text)
-        If formTrainee Is Nothing Or formTrainee.IsDisposed Then
+        If formTrainee Is Nothing OrElse formTrainee.IsDisposed Then
             formTrainee = New frmTrainee
         End If
         ' Buttons stay disabled while frmTrainee is open, until EnableButton is called.
@@ -104,7 +106,7 @@ Partial Public Class frmTraining
         DBCommand.Parameters.Add(DBParameter)
     End Sub
 
-    Private Sub SaveTrainingInfo()
+    Private Function SaveTrainingInfo() As Boolean
         On Error Resume Next
         Dim strSQL As String
         strSQL = "insert into Training(TrainingName,TrainingProvider,TrainingContent,TrainingMode,TrainingStartDate,TrainingStopDate,TrainingFee,TrainingOther) values(?,?,?,?,?,?,?,?)"
@@ -122,10 +124,10 @@ Partial Public Class frmTraining
         AddParameter(DBCommand, txtTrainingStopDate.Value.ToShortDateString)
         AddParameter(DBCommand, IIf(txtTrainingFee.Text = "", Space(1), txtTrainingFee.Text))
         AddParameter(DBCommand, IIf(txtOther.Text = "", Space(1), txtOther.Text))
-        DBCommand.ExecuteNonQuery()
-    End Sub
+        Return ExecuteCommand(DBCommand)
+    End Function
 
-    Private Sub UpdateTrainingInfo()
+    Private Function UpdateTrainingInfo() As Boolean
         On Error Resume Next
         Dim strSQL As String
         strSQL = "update Training set TrainingName=?,TrainingProvider=?,TrainingContent=?,TrainingMode=?,TrainingStartDate=?,TrainingStopDate=?,TrainingFee=?,TrainingOther=? where TrainingKeyIndex=" & gTrainingStructure.iKeyIndex
@@ -140,8 +142,8 @@ Partial Public Class frmTraining
         AddParameter(DBCommand, txtTrainingStopDate.Value.ToShortDateString)
         AddParameter(DBCommand, IIf(txtTrainingFee.Text = "", Space(1), txtTrainingFee.Text))
         AddParameter(DBCommand, IIf(txtOther.Text = "", Space(1), txtOther.Text))
-        DBCommand.ExecuteNonQuery()
-    End Sub
+        Return ExecuteCommand(DBCommand)
+    End Function
     ''' <summary>
     ''' If several courses share the name, the last row read sets iKeyIndex. With no match, the
     ''' previous iKeyIndex is kept.
@@ -205,7 +207,7 @@ Partial Public Class frmTraining
                     Dim strSQL As String = "delete * from Trainee where KeyIndex=" & DataGridTrainee.Item(iIndex, 0)
                     Dim DBCommand As System.Data.IDbCommand
                     DBCommand = CreateCommand(strSQL)
-                    DBCommand.ExecuteNonQuery()
+                    If Not ExecuteCommand(DBCommand) Then Exit Sub
                     ' Refilling resets iTraineeCount and the row indexes to match the database.
                     FillDataGridTrainee()
                     MsgBox("记录已被删除!", MsgBoxStyle.Exclamation, "删除")

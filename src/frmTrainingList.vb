@@ -59,7 +59,7 @@ Public Class frmTrainingList
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         EmployeeTrainingStatus = AddUpdateBrowseEmployee.AddEmployee
-        If formTraining Is Nothing Or formTraining.IsDisposed Then
+        If formTraining Is Nothing OrElse formTraining.IsDisposed Then
             formTraining = New frmTraining
         End If
         ' The buttons stay disabled until EnableButton, which is public, is called.
@@ -82,10 +82,10 @@ Public Class frmTrainingList
                     ' matched through TrainingIndex.
                     strSQL = "delete * from Training where TrainingKeyIndex=" & DataGridTraining(i, 0)
                     icmd = CreateCommand(strSQL)
-                    icmd.ExecuteNonQuery()
+                    If Not ExecuteCommand(icmd) Then Exit Sub
                     strSQL = "delete * from Trainee where TrainingIndex=" & DataGridTraining(i, 0)
                     icmd = CreateCommand(strSQL)
-                    icmd.ExecuteNonQuery()
+                    If Not ExecuteCommand(icmd) Then Exit Sub
                     FillDataGridTraining()
                     MsgBox("培训记录已被删除!", MsgBoxStyle.Exclamation, "删除")
                     ' Refilling renumbers the grid rows, so going on with the old index would read
@@ -114,7 +114,7 @@ Public Class frmTrainingList
             End If
             EmployeeTrainingStatus = AddUpdateBrowseEmployee.UpdateEmployee
 
-            If formTraining Is Nothing Or formTraining.IsDisposed Then
+            If formTraining Is Nothing OrElse formTraining.IsDisposed Then
                 formTraining = New frmTraining
             End If
             DisableButton()
@@ -211,7 +211,7 @@ Public Class frmTrainingList
         ' The progress maximum equals the number of exported course rows, and UpdateProgress is
         ' called once per row.
         iProgressMax = dataset.Tables("Table").Rows.Count
-        If formProgress Is Nothing Or formProgress.IsDisposed Then
+        If formProgress Is Nothing OrElse formProgress.IsDisposed Then
             formProgress = New frmProgress
         End If
         formProgress.Show()
@@ -250,6 +250,7 @@ Public Class frmTrainingList
         Next
 
         formProgress.Close()
+        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly, "提示")
 
         With oSheet

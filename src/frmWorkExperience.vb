@@ -33,7 +33,7 @@ Public Class frmWorkExperience
                     IIf(txtDuty.Text = "", Space(1), Replace(txtDuty.Text, "'", "''")) & "','" & _
                     IIf(txtOther.Text = "", Space(1), Replace(txtOther.Text, "'", "''")) & "')"
             ObjComm = CreateCommand(sqlstring)
-            ObjComm.ExecuteNonQuery()
+            If Not ExecuteCommand(ObjComm) Then Exit Sub
 
             formEmployee.FillExperienceDataGrid()
             ' Yes clears the boxes for another entry; No closes the dialog.
@@ -53,7 +53,7 @@ Public Class frmWorkExperience
                 IIf(txtOther.Text = "", Space(1), Replace(txtOther.Text, "'", "''")) & "' where ExperienceKeyIndex=" & gEmployeeExperienceStructure.iKeyIndex
 
             ObjComm = CreateCommand(sqlstring)
-            ObjComm.ExecuteNonQuery()
+            If Not ExecuteCommand(ObjComm) Then Exit Sub
             formEmployee.FillExperienceDataGrid()
             MsgBox("修改成功!", MsgBoxStyle.Information, "修改员工工作经历")
             Me.Close()

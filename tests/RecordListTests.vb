@@ -214,4 +214,69 @@ Public Class RecordListTests
                                    End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ARefusedSaveOrExportIsShownNotReportedDoneAndAChosenNumberStaysWithItsSharedName()
+        Ui.Run(Sub()
+                   Ui.AddEmployee("E001", "张三")
+                   Ui.AddEmployee("E002", "张三")
+                   Ui.Sql("insert into RewardsPunishment(EmployeeNumber,pName,RewardsDate) values('E001','张三','2024/1/2')")
+                   For Each table As String In {"RewardsPunishment", "Demission", "EmployeeTransfer", "Training", "Trainee"}
+                       Ui.Refuse(table, "insert", "update")
+                   Next
+                   EmployeeRewardsStatus = AddUpdateBrowseEmployee.AddEmployee
+                   EmployeeDemissionStatus = AddUpdateBrowseEmployee.AddEmployee
+                   EmployeeTransferStatus = AddUpdateBrowseEmployee.AddEmployee
+                   EmployeeTrainingStatus = AddUpdateBrowseEmployee.AddEmployee
+                   For Each dialog As Form In New Form() {New frmRewardsPunishment, New frmDemission, New frmEmployeeTransfer, New frmTrainee, New frmTraining}
+                       dialog.Show()
+                       Ui.Wait()
+                       Dim number As Control() = dialog.Controls.Find("cboEmployeeNumber", True)
+                       If number.Length > 0 Then
+                           CType(number(0), ComboBox).SelectedItem = "E001"
+                           Assert.Equal("E001", number(0).Text)
+                       End If
+                       CType(dialog.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                       Assert.True(dialog.Visible)
+                   Next
+                   EmployeeTrainingStatus = AddUpdateBrowseEmployee.UpdateEmployee
+                   Ui.Sql("alter table Training rename to Courses")
+                   Ui.Shown(Of frmTraining)().btnSave.PerformClick()
+                   Assert.Equal(5, Ui.Messages.Where(Function(m) m.Contains("refused")).Count())
+                   Assert.Contains("Training", Ui.Messages.Last())
+                   Assert.Equal(6, Ui.Messages.Count)
+                   Assert.Equal("在职", Ui.Sql("select Status from Employee where eNumber='E001'").Rows(0)(0))
+
+                   formRewardsPunishmentList.Show()
+                   Ui.Wait()
+                   Ui.Sql("alter table RewardsPunishment rename to Gone")
+                   formRewardsPunishmentList.btnExport.PerformClick()
+                   Assert.Equal(7, Ui.Messages.Count)
+                   Assert.DoesNotContain("数据已成功导出到Excel文件", Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TraineesOfANewCourseWithNoNameJoinThatCourse()
+        Ui.Run(Sub()
+                   Ui.AddEmployee("E001", "张三")
+                   For i As Integer = 1 To 5
+                       Ui.Sql("insert into Training(TrainingName) values('课程" & i & "')")
+                   Next
+                   Ui.InMainWindow(Sub()
+                                       formMain.mnuTraining.PerformClick()
+                                       Ui.Wait()
+                                       Ui.InDialog(Of frmTraining)(Sub(course) course.btnAddTrainee.PerformClick())
+                                       Ui.InDialog(Of frmTrainee)(Sub(trainee)
+                                                                      trainee.cboEmployeeNumber.SelectedItem = "E001"
+                                                                      Ui.Answers.Enqueue(DialogResult.No)
+                                                                      trainee.btnSave.PerformClick()
+                                                                  End Sub)
+                                       Ui.When(Function() Ui.Shown(Of frmTrainee)() Is Nothing AndAlso Ui.Shown(Of frmTraining)() IsNot Nothing, Sub() Ui.Shown(Of frmTraining)().btnExit.PerformClick())
+                                       formTrainingList.btnAdd.PerformClick()
+                                       Ui.Wait()
+                                       Assert.Equal(6L, Ui.Sql("select TrainingIndex from Trainee").Rows(0)(0))
+                                   End Sub)
+               End Sub)
+    End Sub
 End Class
