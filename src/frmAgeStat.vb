@@ -81,7 +81,7 @@ Partial Public Class frmAgeStat
                     End If
                 End If
                 dbCommand = CreateCommand(strSQL)
-                dbReader = dbCommand.ExecuteReader
+                dbReader = OpenReader(dbCommand)
                 While dbReader.Read
                     iAgesEmployeeNumber(i) = iAgesEmployeeNumber(i) + 1
                 End While
@@ -119,7 +119,8 @@ Partial Public Class frmAgeStat
         On Error Resume Next
         iAgesAllEmployeeCount = 0
         strAgeClass = Trim(txtAge.Text)
-        If ParseAgeClass() Then
+        ' A single age is not saved, as the chart needs two or more.
+        If ParseAgeClass() And UBound(iParsedAgeClass) >= 1 Then
             ' The untrimmed text is saved, while the parse above used the trimmed text.
             setSystemParam(SystemParameter.AgeClass, txtAge.Text)
             DrawAgePie()
@@ -165,9 +166,9 @@ Partial Public Class frmAgeStat
             Else
                 If j = UBound(iAgesEmployeeNumber) + 1 Then
                     Row = Row + 1
-                    xlApp.Cells(Row, Col) = "年龄> " & strParsedAgeClass(j - 2)
+                    xlApp.Cells(Row, Col) = "年龄>= " & strParsedAgeClass(j - 2)
                     Row = Row + 1
-                    xlApp.Cells(Row, Col) = "年龄> " & strParsedAgeClass(j - 2) & "比例"
+                    xlApp.Cells(Row, Col) = "年龄>= " & strParsedAgeClass(j - 2) & "比例"
                 Else
                     Row = Row + 1
                     xlApp.Cells(Row, Col) = "年龄介于" & strParsedAgeClass(j - 2) & "-" & strParsedAgeClass(j - 1)

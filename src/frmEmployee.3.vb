@@ -50,7 +50,7 @@ Partial Public Class frmEmployee
         ' navigation can continue.
         If EmployeeFormStatus = AddUpdateBrowseEmployee.AddEmployee Then
             getEmployeeInfoFromControls()
-            AddNewEmployeeToDatabase()
+            If Not AddNewEmployeeToDatabase() Then Exit Sub
             ' Style 4 shows Yes/No buttons; 48 above is the exclamation icon and 64 below is the
             ' information icon.
             If MsgBox("添加成功！ 是否需要继续添加 ?", 4, "提示") = vbYes Then
@@ -61,13 +61,13 @@ Partial Public Class frmEmployee
             End If
         ElseIf EmployeeFormStatus = AddUpdateBrowseEmployee.UpdateEmployee Then
             getEmployeeInfoFromControls()
-            UpdateEmployeeToDatabase()
+            If Not UpdateEmployeeToDatabase() Then Exit Sub
             MsgBox("保存成功!", 64, "修改员工信息")
             formMain.FillMainDataGrid()
             Me.Dispose()
         ElseIf EmployeeFormStatus = AddUpdateBrowseEmployee.BrowseEmployee Then
             getEmployeeInfoFromControls()
-            UpdateEmployeeToDatabase()
+            If Not UpdateEmployeeToDatabase() Then Exit Sub
             MsgBox("保存成功!", 64, "修改员工信息")
         End If
 

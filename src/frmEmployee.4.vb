@@ -503,10 +503,12 @@ Partial Public Class frmEmployee
         End With
         If OpenFileDlg.ShowDialog() = DialogResult.OK Then
             PhotoPath = OpenFileDlg.FileName
-            txtPhoto.Text = PhotoPath
             ' Image.FromFile keeps the file open for as long as the image exists, so the chosen
-            ' file stays locked while it is shown.
+            ' file stays locked while it is shown. A file that is no image is said, and its path
+            ' is not kept.
             picEmployee.Image = Image.FromFile(PhotoPath)
+            If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+            txtPhoto.Text = PhotoPath
         End If
 
     End Sub

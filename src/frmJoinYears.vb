@@ -71,7 +71,7 @@ Public Class frmJoinYears
                     sSqlText = "select * from Employee where Status='在职' and datediff('yyyy',ComeDate,Date())>=" & iParsedJoinYears(i - 1) & " and datediff('yyyy',ComeDate,Date())<" & iParsedJoinYears(i)
                 End If
                 icmd = CreateCommand(sSqlText)
-                irst = icmd.ExecuteReader
+                irst = OpenReader(icmd)
                 While irst.Read
                     iJoinYearsNumber(i) += 1
                 End While
@@ -102,7 +102,8 @@ Public Class frmJoinYears
         ' every redraw or each share comes out too small.
         iJoinYearsAllEmployeeCount = 0
         strJoinYears = Trim(txtJoinYears.Text)
-        If ParseJoinYears() Then
+        ' A single cut point is not saved, as the chart needs two or more.
+        If ParseJoinYears() And UBound(iParsedJoinYears) >= 1 Then
             setSystemParam(SystemParameter.JoinYears, txtJoinYears.Text)
 
             DrawJoinYearsPie()
@@ -151,9 +152,9 @@ Public Class frmJoinYears
                 oExcel.Cells(k, j) = "工龄< " & strParsedJoinYears(i - 1) & "年" & "比例"
             ElseIf i = UBound(iJoinYearsNumber) + 1 Then
                 k = k + 1
-                oExcel.Cells(k, j) = "工龄> " & strParsedJoinYears(i - 2) & "年"
+                oExcel.Cells(k, j) = "工龄>= " & strParsedJoinYears(i - 2) & "年"
                 k = k + 1
-                oExcel.Cells(k, j) = "工龄> " & strParsedJoinYears(i - 2) & "年" & "比例"
+                oExcel.Cells(k, j) = "工龄>= " & strParsedJoinYears(i - 2) & "年" & "比例"
             Else
                 k = k + 1
                 oExcel.Cells(k, j) = "工龄介于" & strParsedJoinYears(i - 2) & "-" & strParsedJoinYears(i - 1) & "年"

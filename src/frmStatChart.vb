@@ -84,7 +84,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Sex='男'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         ' Rows are counted one by one on the client. The count adds to a form field that starts at
         ' zero, so this method must run only once per form instance.
         While (dr.Read())
@@ -94,7 +94,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Sex='女'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iWomanNumber = iWomanNumber + 1
         End While
@@ -134,7 +134,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Married='未婚'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iUnMarriedNumber = iUnMarriedNumber + 1
         End While
@@ -142,7 +142,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Married='已婚'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iMarriedNumber = iMarriedNumber + 1
         End While
@@ -151,7 +151,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Married='离异'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iDivorceNumber = iDivorceNumber + 1
         End While
@@ -160,7 +160,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Married='丧偶'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iLostLoverNumber = iLostLoverNumber + 1
         End While
@@ -202,7 +202,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='文盲'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iIlliteracy = iIlliteracy + 1
         End While
@@ -210,7 +210,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='小学'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iPrimary = iPrimary + 1
         End While
@@ -218,7 +218,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='初中'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iMiddleSchool = iMiddleSchool + 1
         End While
@@ -226,7 +226,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='高中'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iHighSchool = iHighSchool + 1
         End While
@@ -234,7 +234,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='中专/技校'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iTechnicalSchool = iTechnicalSchool + 1
         End While
@@ -242,7 +242,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='大专'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iMajor = iMajor + 1
         End While
@@ -250,7 +250,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='本科'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iBachelor = iBachelor + 1
         End While
@@ -258,7 +258,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='硕士'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iMaster = iMaster + 1
         End While
@@ -266,7 +266,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='博士'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iSavant = iSavant + 1
         End While
@@ -274,7 +274,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and FirstBachelor='博士后'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iErudition = iErudition + 1
         End While
@@ -338,7 +338,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Political='党员'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iCommunistMember = iCommunistMember + 1
         End While
@@ -346,7 +346,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Political='团员'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iLeagueMember = iLeagueMember + 1
         End While
@@ -354,7 +354,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Political='民主党派'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iDemocrat = iDemocrat + 1
         End While
@@ -362,7 +362,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Employee where Status='在职' and Political='其他'"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iOther = iOther + 1
         End While
@@ -401,7 +401,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Department"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iDepartmentNumber = iDepartmentNumber + 1
         End While
@@ -412,7 +412,7 @@ Public Class frmStatChart
         ' names will not fit the slots.
         ReDim strDepartmentName(iDepartmentNumber)
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         iPurposeLoop = 0
         While (dr.Read())
             strDepartmentName(iPurposeLoop) = dr("DepartmentName")
@@ -427,7 +427,7 @@ Public Class frmStatChart
             ' all active employees.
             strSQLString = "select * from Employee where Status='在职' and Department='" & Replace(strDepartmentName(iPurposeLoop), "'", "''") & "'"
             cmd = CreateCommand(strSQLString)
-            dr = cmd.ExecuteReader()
+            dr = OpenReader(cmd)
             While (dr.Read())
                 iDepartmentManNumber(iPurposeLoop) = iDepartmentManNumber(iPurposeLoop) + 1
             End While
@@ -461,7 +461,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from ePosition"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iPositionNumber = iPositionNumber + 1
         End While
@@ -473,7 +473,7 @@ Public Class frmStatChart
         iPositionNumber = iPositionNumber + 1
         ReDim strPositionName(iPositionNumber)
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         iPurposeLoop = 0
         While (dr.Read())
             strPositionName(iPurposeLoop) = dr("PositionName")
@@ -490,7 +490,7 @@ Public Class frmStatChart
             ' other thePosition value are left out of both the slices and iAllPositionEmployee.
             strSQLString = "select * from Employee where Status='在职' and thePosition='" & Replace(strPositionName(iPurposeLoop), "'", "''") & "'"
             cmd = CreateCommand(strSQLString)
-            dr = cmd.ExecuteReader()
+            dr = OpenReader(cmd)
             While (dr.Read())
                 iPositionManNumber(iPurposeLoop) = iPositionManNumber(iPurposeLoop) + 1
             End While
@@ -520,7 +520,7 @@ Public Class frmStatChart
 
         strSQLString = "select * from Title"
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         While (dr.Read())
             iTitleNumber = iTitleNumber + 1
         End While
@@ -531,7 +531,7 @@ Public Class frmStatChart
         iTitleNumber = iTitleNumber + 1
         ReDim strTitleName(iTitleNumber)
         cmd = CreateCommand(strSQLString)
-        dr = cmd.ExecuteReader()
+        dr = OpenReader(cmd)
         iPurposeLoop = 0
         While (dr.Read())
             strTitleName(iPurposeLoop) = dr("TitleName")
@@ -548,7 +548,7 @@ Public Class frmStatChart
             ' the slices and iAllTitleEmployee.
             strSQLString = "select * from Employee where Status='在职' and theTitle='" & Replace(strTitleName(iPurposeLoop), "'", "''") & "'"
             cmd = CreateCommand(strSQLString)
-            dr = cmd.ExecuteReader()
+            dr = OpenReader(cmd)
             While (dr.Read())
                 iTitleManNumber(iPurposeLoop) = iTitleManNumber(iPurposeLoop) + 1
             End While

@@ -42,6 +42,16 @@ Module modDatabase
         End Try
     End Function
 
+    ' Runs a query. A failure is shown and an empty reader returned, so a loop over its rows ends.
+    Public Function OpenReader(ByVal cmd As IDbCommand) As IDataReader
+        Try
+            Return cmd.ExecuteReader()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "错误提示")
+            Return New DataTable().CreateDataReader()
+        End Try
+    End Function
+
     Public Sub CloseDatabase()
         On Error Resume Next
         conn.Close()

@@ -157,10 +157,10 @@ catchError:
     'Method
     Public curEmployee As New clsEmployee
     ''' <summary>
-    ''' Inserts curEmployee as a new Employee row, so curEmployee must be filled first. Errors are
-    ''' ignored and nothing is returned, so the caller cannot tell whether the insert happened.
+    ''' Inserts curEmployee as a new Employee row, so curEmployee must be filled first. A failed
+    ''' insert is shown and False returned.
     ''' </summary>
-    Function AddNewEmployeeToDatabase()
+    Function AddNewEmployeeToDatabase() As Boolean
         On Error Resume Next
         Dim strSQL As String
         strSQL = "insert into Employee(eNumber,pName,EnglishName,Sex,Department,thePosition,theTitle,ComeDate,Birthday," & _
@@ -187,7 +187,7 @@ catchError:
         ' the insert text exactly; moving one line shifts every later value into the wrong column.
         AddParameter(cmd, curEmployee.strNumber)
         AddParameter(cmd, curEmployee.strName)
-        AddParameter(cmd, curEmployee.strEnglishName & " ")
+        AddParameter(cmd, curEmployee.strEnglishName)
         AddParameter(cmd, curEmployee.strSex)
         AddParameter(cmd, curEmployee.strDepartment)
         AddParameter(cmd, curEmployee.strPosition)
@@ -238,13 +238,14 @@ catchError:
         AddParameter(cmd, curEmployee.strEmployeeEmail)
         AddParameter(cmd, curEmployee.strContactOther)
         AddParameter(cmd, curEmployee.strEmployeeOther)
-        cmd.ExecuteNonQuery()
+        Return ExecuteCommand(cmd)
 
     End Function
     ''' <summary>
-    ''' Writes curEmployee over the Employee row at the current list position. Errors are ignored.
+    ''' Writes curEmployee over the Employee row at the current list position. A failed update is
+    ''' shown and False returned.
     ''' </summary>
-    Function UpdateEmployeeToDatabase()
+    Function UpdateEmployeeToDatabase() As Boolean
         On Error Resume Next
         Dim strSQL As String
         strSQL = "update Employee set eNumber=?,pName=?,EnglishName=?,Sex=?,Department=?,thePosition=?,theTitle=?,"
@@ -321,7 +322,7 @@ catchError:
         AddParameter(cmd, curEmployee.strEmployeeEmail)
         AddParameter(cmd, curEmployee.strContactOther)
         AddParameter(cmd, curEmployee.strEmployeeOther)
-        cmd.ExecuteNonQuery()
+        Return ExecuteCommand(cmd)
 
     End Function
     ''' <summary>
@@ -394,14 +395,14 @@ catchError:
         rs.Close()
     End Function
     ''' <summary>
-    ''' Removes the Employee row with the given KeyIndex. Errors are ignored.
+    ''' Removes the Employee row with the given KeyIndex. A failure is shown.
     ''' </summary>
     Function DeleteEmployee(ByVal iEmployeeKeyIndex As Integer)
         On Error Resume Next
         Dim SQLString As String
         SQLString = "delete * from Employee where KeyIndex=" & iEmployeeKeyIndex
         Dim cmd As IDbCommand = CreateCommand(SQLString)
-        cmd.ExecuteNonQuery()
+        ExecuteCommand(cmd)
     End Function
     Public Sub GetAllEmployeeNumberAndName()
         On Error Resume Next

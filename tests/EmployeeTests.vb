@@ -128,4 +128,43 @@ Public Class EmployeeTests
                                    End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ARefusedSaveOfAnEmployeeOrItsRecordsIsShownAndItsWindowStays()
+        Ui.Run(Sub()
+                   Ui.Sql("insert into Department values('0','研发部')")
+                   Ui.AddEmployee("E001", "张三")
+                   Ui.Refuse("Employee", "insert", "update")
+                   Ui.Refuse("WorkExperience", "insert")
+                   Ui.Refuse("SocietyRelation", "insert")
+                   Ui.InMainWindow(Sub()
+                                       formMain.mnuEmployeeBrowse.PerformClick()
+                                       Ui.Wait()
+                                       formEmployee.btnSave.PerformClick()
+                                       formEmployee.TabControlEmployee.SelectedTab = formEmployee.TabExperience
+                                       formEmployee.btnWorkExperienceAdd.PerformClick()
+                                       Ui.Wait()
+                                       formWorkExperience.btnSave.PerformClick()
+                                       Assert.True(formWorkExperience.Visible)
+                                       formWorkExperience.Close()
+                                       formEmployee.TabControlEmployee.SelectedTab = formEmployee.TabSocietyRelation
+                                       formEmployee.btnSocialRelationAdd.PerformClick()
+                                       Ui.Wait()
+                                       formSocialRelation.btnSave.PerformClick()
+                                       Assert.True(formSocialRelation.Visible)
+                                       formSocialRelation.Close()
+                                       formEmployee.Dispose()
+                                       formMain.mnuEmployeeAdd.PerformClick()
+                                       Ui.Wait()
+                                       formEmployee.txtNumber.Text = "E002"
+                                       formEmployee.txtName.Text = "李四"
+                                       formEmployee.cboDepartment.Text = "研发部"
+                                       formEmployee.cboStatus.SelectedIndex = 0
+                                       formEmployee.btnSave.PerformClick()
+                                       Assert.True(formEmployee.Visible)
+                                       Assert.Equal(4, Ui.Messages.Count)
+                                       Assert.All(Ui.Messages, Sub(m) Assert.Contains("refused", m))
+                                   End Sub)
+               End Sub)
+    End Sub
 End Class

@@ -33,6 +33,18 @@ Public Class QueryTests
                                        Assert.Equal({"A"}, results(0))
                                        Assert.Equal({"A", "B"}, results(1))
                                        Assert.Equal({"C"}, results(2))
+                                       ' A date that cannot be read is said, and the grid keeps the last query.
+                                       Dim last As String = strDataGridQuery
+                                       Ui.InDialog(Of frmQueryBirthday)(Sub(q)
+                                                                            q.txtStartDate.Text = "abc"
+                                                                            q.btnQuery.PerformClick()
+                                                                            Assert.True(q.Visible)
+                                                                            q.Close()
+                                                                        End Sub)
+                                       formMain.mnuQueryBirthday.PerformClick()
+                                       Ui.Wait()
+                                       Assert.Equal(1, Ui.Messages.Count)
+                                       Assert.Equal(last, strDataGridQuery)
                                    End Sub)
                End Sub)
     End Sub

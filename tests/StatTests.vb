@@ -94,4 +94,21 @@ Public Class StatTests
                                    End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AStatisticWhoseQueryFailsSaysSoAndShowsZero()
+        Ui.Run(Sub()
+                   Ui.Sql("alter table Employee rename to Gone")
+                   Ui.InMainWindow(Sub()
+                                       formMain.mnuStatSex.PerformClick()
+                                       Ui.Wait()
+                                       Assert.All(Labels(Ui.Shown(Of frmStatChart)().MSChart), Sub(label) Assert.EndsWith(": 0 人", label))
+                                       formMain.mnuStatAge.PerformClick()
+                                       Ui.Wait()
+                                       Assert.NotNull(Ui.Shown(Of frmAgeStat)())
+                                       Assert.True(Ui.Messages.Count >= 3)
+                                       Assert.All(Ui.Messages, Sub(m) Assert.Contains("Employee", m))
+                                   End Sub)
+               End Sub)
+    End Sub
 End Class
