@@ -143,13 +143,7 @@ Public Class frmPosition
                 cmdPosition.ExecuteNonQuery()
             Next i
         End If
-        If Err.Number <> 0 Then
-            MsgBox(Err.Description, 0, "错误提示")
-            trans.Rollback()
-            Exit Function
-        End If
-        trans.Commit()
-        Return True
+        Return EndTransaction(trans)
     End Function
 
     Private Sub ResetTextPosition()

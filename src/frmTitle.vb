@@ -120,13 +120,7 @@ Public Class frmTitle
             cmd.Transaction = trans
             cmd.ExecuteNonQuery()
         Next
-        If Err.Number <> 0 Then
-            MsgBox(Err.Description, 0, "错误提示")
-            trans.Rollback()
-            Exit Function
-        End If
-        trans.Commit()
-        Return True
+        Return EndTransaction(trans)
     End Function
 
     Private Sub ResetTextTitle()

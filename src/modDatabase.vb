@@ -42,6 +42,18 @@ Module modDatabase
         End Try
     End Function
 
+    ' Ends a transaction whose commands ran under On Error Resume Next: where one failed, it is
+    ' rolled back, the failure shown and False returned; else it is committed.
+    Public Function EndTransaction(ByVal trans As IDbTransaction) As Boolean
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示")
+            trans.Rollback()
+            Return False
+        End If
+        trans.Commit()
+        Return True
+    End Function
+
     ' Runs a query. A failure is shown and an empty reader returned, so a loop over its rows ends.
     Public Function OpenReader(ByVal cmd As IDbCommand) As IDataReader
         Try
