@@ -43,7 +43,8 @@ Public Class LoginTests
                                         formSoftwareRegister.txtRegisterCode.Text = "123456"
                                         formSoftwareRegister.btnReg.PerformClick()
                                     End Sub)
-                   Ui.When(Function() formSoftwareRegister.Visible, Sub() formSoftwareRegister.btnExit.PerformClick())
+                   ' Once the wrong code was refused, not inside that message's own loop.
+                   Ui.When(Function() formSoftwareRegister.Visible AndAlso Ui.Messages.Contains("注册码不正确!"), Sub() formSoftwareRegister.btnExit.PerformClick())
                    Dim login As New frmLogin
                    login.ShowDialog()
                    Assert.True(registerShown)
