@@ -1,7 +1,6 @@
 Option Explicit On 
 
 Imports System.Data.SqlClient
-Imports PublicFunc
 
 Partial Public Class frmEmployee
     Inherits System.Windows.Forms.Form
