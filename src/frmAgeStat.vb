@@ -190,7 +190,7 @@ Partial Public Class frmAgeStat
         Row = Row + 1
         xlApp.Cells(Row, Col) = iAgesAllEmployeeCount
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information, "提示")
         With xlSheet1
             ' Row and Col now address the last written cell, so this range covers the whole table.

@@ -145,20 +145,18 @@ Public Class frmDemissionList
         For i = 0 To iDemissionCount - 1
             If DataGridDemission.IsSelected(i) = True Then
                 bIsSelected = True
-                ' 16 + 4 is the critical icon with Yes/No buttons. 16 + 32 combines to 48, the
-                ' exclamation icon, and 64 is information.
-                If MsgBox("确定要删除该记录吗?", 16 + 4, "提示") = MsgBoxResult.Yes Then
+                If MsgBox("确定要删除该记录吗?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "提示") = MsgBoxResult.Yes Then
                     strSQL = "delete * from Demission" & " where DemissionKeyIndex=" & DataGridDemission.Item(i, 0)
                     dbCommand = CreateCommand(strSQL)
                     If Not ExecuteCommand(dbCommand) Then Exit Sub
                     FillDataGridDemission()
-                    MsgBox("该记录已被删除!", 16 + 32, "删除")
+                    MsgBox("该记录已被删除!", MsgBoxStyle.Exclamation, "删除")
                     Exit Sub
                 End If
             End If
         Next
         If Not bIsSelected Then
-            MsgBox("请先选中要删除的员工离职记录", 16 + 32, "提示")
+            MsgBox("请先选中要删除的员工离职记录", MsgBoxStyle.Exclamation, "提示")
         End If
     End Sub
 
@@ -236,8 +234,8 @@ Public Class frmDemissionList
         Next
         formProgress.Close()
         ' This message appears before the sheet is formatted and before Excel is made visible.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
-        MsgBox("数据已成功导出到Excel文件", 64, "提示")
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
+        MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information, "提示")
 
         With xlSheet
             .Range(.Cells(1, 1), .Cells(1, iTotalField)).Font.Name = "黑体"

@@ -103,7 +103,7 @@ Public Class frmDepartment
         cmd = CreateCommand(strSQL)
         dtr = cmd.ExecuteReader
         ' A list that could not be read is not saved over the table: the window closes.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         lstDepartment.Items.Clear()
         Do While dtr.Read
             lstDepartment.Items.Add(dtr("DepartmentName"))

@@ -507,7 +507,7 @@ Partial Public Class frmEmployee
             ' file stays locked while it is shown. A file that is no image is said, and its path
             ' is not kept.
             picEmployee.Image = Image.FromFile(PhotoPath)
-            If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+            If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
             txtPhoto.Text = PhotoPath
         End If
 

@@ -22,25 +22,25 @@ Partial Public Class frmEmployee
         On Error Resume Next
 
         If txtNumber.Text = "" Then
-            MsgBox("员工编号不能为空!", 48, "提示")
+            MsgBox("员工编号不能为空!", MsgBoxStyle.Exclamation, "提示")
             txtNumber.Focus()
             Exit Sub
         End If
 
         If txtName.Text = "" Then
-            MsgBox("员工姓名不能为空!", 48, "提示")
+            MsgBox("员工姓名不能为空!", MsgBoxStyle.Exclamation, "提示")
             txtName.Focus()
             Exit Sub
         End If
 
         If cboDepartment.Text = "" Then
-            MsgBox("员工所属部门不能为空!", 48, "提示")
+            MsgBox("员工所属部门不能为空!", MsgBoxStyle.Exclamation, "提示")
             cboDepartment.Focus()
             Exit Sub
         End If
 
         If cboStatus.Text = "" Then
-            MsgBox("员工在职状态不能为空!", 48, "提示")
+            MsgBox("员工在职状态不能为空!", MsgBoxStyle.Exclamation, "提示")
             cboStatus.Focus()
             Exit Sub
         End If
@@ -51,9 +51,7 @@ Partial Public Class frmEmployee
         If EmployeeFormStatus = AddUpdateBrowseEmployee.AddEmployee Then
             getEmployeeInfoFromControls()
             If Not AddNewEmployeeToDatabase() Then Exit Sub
-            ' Style 4 shows Yes/No buttons; 48 above is the exclamation icon and 64 below is the
-            ' information icon.
-            If MsgBox("添加成功！ 是否需要继续添加 ?", 4, "提示") = vbYes Then
+            If MsgBox("添加成功！ 是否需要继续添加 ?", MsgBoxStyle.YesNo, "提示") = vbYes Then
                 ClearAllInputBox()
             Else
                 formMain.FillMainDataGrid()
@@ -62,13 +60,13 @@ Partial Public Class frmEmployee
         ElseIf EmployeeFormStatus = AddUpdateBrowseEmployee.UpdateEmployee Then
             getEmployeeInfoFromControls()
             If Not UpdateEmployeeToDatabase() Then Exit Sub
-            MsgBox("保存成功!", 64, "修改员工信息")
+            MsgBox("保存成功!", MsgBoxStyle.Information, "修改员工信息")
             formMain.FillMainDataGrid()
             Me.Dispose()
         ElseIf EmployeeFormStatus = AddUpdateBrowseEmployee.BrowseEmployee Then
             getEmployeeInfoFromControls()
             If Not UpdateEmployeeToDatabase() Then Exit Sub
-            MsgBox("保存成功!", 64, "修改员工信息")
+            MsgBox("保存成功!", MsgBoxStyle.Information, "修改员工信息")
         End If
 
         ' This runs in every mode. After "continue adding" it is the only refresh, so each new

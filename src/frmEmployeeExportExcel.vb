@@ -196,7 +196,7 @@ Public Class frmEmployeeExportExcel
             formProgress.UpdateProgress()
         Next
         formProgress.Close()
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Function
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Function
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information, "提示")
 
         ' Formatting runs after all data is written. With 3 employees and 5 fields, borders cover

@@ -112,9 +112,9 @@ Public Class frmEmployeeTransfer
 
             Call formEmployeeTransferList.FillDataGridTransfer()
 
-            ' Style 4 shows Yes and No buttons. On Yes the form stays open in add mode with the
-            ' fields cleared, ready for the next transfer.
-            If MsgBox("添加成功！ 是否需要继续添加 ?", 4, "提示") = MsgBoxResult.Yes Then
+            ' On Yes the form stays open in add mode with the fields cleared, ready for the next
+            ' transfer.
+            If MsgBox("添加成功！ 是否需要继续添加 ?", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
                 '清除所有的文本框。
                 Call ClearAllInputBox()
             Else
@@ -144,8 +144,7 @@ Public Class frmEmployeeTransfer
             '--- 重新显示所有的员工调动记录 ---
             Call formEmployeeTransferList.FillDataGridTransfer()
 
-            ' Style 64 shows the information icon.
-            MsgBox("修改成功!", 64, "修改")
+            MsgBox("修改成功!", MsgBoxStyle.Information, "修改")
             Me.Dispose()
         End If
     End Sub

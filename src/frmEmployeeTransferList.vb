@@ -222,7 +222,7 @@ Public Class frmEmployeeTransferList
         Next
         formProgress.Close()
         ' The message appears before the formatting below is applied.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information, "提示")
         With xlsMSheet
             ' Only the header row gets the font; the borders cover the header and all data rows.

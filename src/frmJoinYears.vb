@@ -175,7 +175,7 @@ Public Class frmJoinYears
         Next
         k = k + 1
         oExcel.Cells(k, j) = iJoinYearsAllEmployeeCount
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly, "提示")
         With objSheet
 

@@ -111,7 +111,7 @@ Public Class frmPosition
         cmdPosition = CreateCommand(sql)
         Dim objReader As IDataReader = cmdPosition.ExecuteReader
         ' A list that could not be read is not saved over the table: the window closes.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         ' Clearing first keeps a reload from duplicating entries.
         lstPosition.Items.Clear()
         Do While objReader.Read

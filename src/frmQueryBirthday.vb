@@ -29,7 +29,7 @@ Public Class frmQueryBirthday
         ' days, so both dates must share one month, as every radio choice gives.
         strDataGridQuery = "select KeyIndex,eNumber as 员工编号,pName as 姓名,EnglishName as 英文名,Sex as 性别,FirstBachelor as 学历,Department as 部门,thePosition as 职位,theTitle as 职称,ComeDate as 入职日期,Birthday as 生日,MobilePhone as 手机号码 from Employee where Status='在职' and (DatePart('m',Birthday)='" & CDate(txtStartDate.Text).Month & "' And (DatePart('d',Birthday) between '" & CDate(txtStartDate.Text).Day & "' and '" & CDate(txtEndDate.Text).Day & "')) ORDER BY eNumber"
         ' A date that cannot be read is said, and the window stays for it to be put right.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         Me.Close()
         formMain.FillMainDataGrid()
     End Sub

@@ -23,10 +23,9 @@ Public Class frmQueryContract
     ' 输入参数  ：sender,e
     '******************************************************************************
     Private Sub frmQueryContract_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
-        ' 27 is the Escape key code. KeyPreview is True, so the form sees the key even when a
-        ' child control has focus.
+        ' KeyPreview is True, so the form sees the key even when a child control has focus.
         Select Case e.KeyCode
-            Case 27
+            Case Keys.Escape
                 Me.Dispose()
         End Select
     End Sub

@@ -92,7 +92,7 @@ Public Class frmRewardsPunishment
             If Not ExecuteCommand(iCommand) Then Exit Sub
             formRewardsPunishmentList.FillDataGridRewards()
 
-            MsgBox("修改成功!", 64, "修改奖惩记录")
+            MsgBox("修改成功!", MsgBoxStyle.Information, "修改奖惩记录")
             Me.Dispose()
 
         End If

@@ -336,7 +336,7 @@ Public Class frmRewardsPunishmentList
             formProgress.UpdateProgress()
         Next
         formProgress.Close()
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "提示")
         With iExcelWorkSheet
             .Range(.Cells(1, 1), .Cells(1, iCon)).Font.Name = "黑体"

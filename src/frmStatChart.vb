@@ -657,7 +657,7 @@ Public Class frmStatChart
 
         ' The message appears before formatting, and Excel is made visible only after it is
         ' dismissed.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -745,7 +745,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iUnMarriedNumber + iMarriedNumber + iDivorceNumber + iLostLoverNumber
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -907,7 +907,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = K
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -994,7 +994,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = K
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -1047,7 +1047,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iAllDepartmentEmployee
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -1099,7 +1099,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iAllPositionEmployee
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet
@@ -1151,7 +1151,7 @@ Public Class frmStatChart
         I = I + 1
         ExcelApp.Cells(I, J) = iAllTitleEmployee
 
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "提示")
 
         With mySheet

@@ -94,7 +94,7 @@ Public Class frmTitle
         Dim cmd1 As IDbCommand = CreateCommand(strCmdSql)
         Dim odr1 As IDataReader = cmd1.ExecuteReader()
         ' A list that could not be read is not saved over the table: the window closes.
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         lstTitle.Items.Clear()
         While odr1.Read() = True
             lstTitle.Items.Add(odr1.Item("TitleName"))

@@ -31,7 +31,7 @@ Public Class frmUser
         Sql = "select * from UserList"
         Cmd = CreateCommand(Sql)
         r = Cmd.ExecuteReader
-        If Err.Number <> 0 Then MsgBox(Err.Description, 0, "错误提示") : Exit Sub
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         cboUserName.Items.Clear()
         Do While r.Read
             cboUserName.Items.Add(r("UserName"))

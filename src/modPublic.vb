@@ -124,7 +124,7 @@ Module modPublic
         Exit Function
 catchError:
         ' After the message box, the function returns Nothing.
-        MsgBox(Err.Description, 0, "错误提示")
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示")
         Exit Function
     End Function
     Function setSystemParam(ByVal systemParam As SystemParameter, ByVal strValue As String)
