@@ -29,7 +29,7 @@ Public Class frmDemission
         cboEmployeeNumber.Text = gDemissionStructure.strEmployeeNumber
         cboEmployeeName.Text = gDemissionStructure.strEmployeeName
         txtDemissionDate.Value = CDate(gDemissionStructure.strDemissionDate)
-        cboDemissionReason.Text = gDemissionStructure.strDemissionResaon
+        cboDemissionReason.Text = gDemissionStructure.strDemissionReason
         txtOther.Text = gDemissionStructure.strOther
 
     End Sub
@@ -52,20 +52,20 @@ Public Class frmDemission
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error Resume Next
-        Dim sqlSQL As String
+        Dim strSQL As String
         Dim cmdSQL As IDbCommand
         Dim Response As Integer
 
         If EmployeeDemissionStatus = AddUpdateBrowseEmployee.AddEmployee Then
             ' Blank fields are stored as a single space, not an empty string. The date comes from
             ' the picker's Value, formatted by the current culture's short date pattern.
-            sqlSQL = "insert into Demission(EmployeeNumber,pName,DemissionDate,DemissionReason,Other) values('" & IIf(cboEmployeeNumber.Text = "", Space(1), SqlText(cboEmployeeNumber.Text)) & "','" & IIf(cboEmployeeName.Text = "", Space(1), SqlText(cboEmployeeName.Text)) & "','" & txtDemissionDate.Value.ToShortDateString() & "','" & IIf(cboDemissionReason.Text = "", Space(1), SqlText(cboDemissionReason.Text)) & "','" & IIf(txtOther.Text = "", Space(1), SqlText(txtOther.Text)) & "')"
-            cmdSQL = CreateCommand(sqlSQL)
+            strSQL = "insert into Demission(EmployeeNumber,pName,DemissionDate,DemissionReason,Other) values('" & IIf(cboEmployeeNumber.Text = "", Space(1), SqlText(cboEmployeeNumber.Text)) & "','" & IIf(cboEmployeeName.Text = "", Space(1), SqlText(cboEmployeeName.Text)) & "','" & txtDemissionDate.Value.ToShortDateString() & "','" & IIf(cboDemissionReason.Text = "", Space(1), SqlText(cboDemissionReason.Text)) & "','" & IIf(txtOther.Text = "", Space(1), SqlText(txtOther.Text)) & "')"
+            cmdSQL = CreateCommand(strSQL)
             If Not ExecuteCommand(cmdSQL) Then Exit Sub
             ' Marks the employee as departed by matching eNumber against the typed employee
             ' number, once the insert is saved.
-            sqlSQL = "update Employee set Status='离职' where eNumber='" & SqlText(cboEmployeeNumber.Text) & "'"
-            cmdSQL = CreateCommand(sqlSQL)
+            strSQL = "update Employee set Status='离职' where eNumber='" & SqlText(cboEmployeeNumber.Text) & "'"
+            cmdSQL = CreateCommand(strSQL)
             If Not ExecuteCommand(cmdSQL) Then Exit Sub
 
             Response = MsgBox("添加成功！ 是否需要继续添加 ?", MsgBoxStyle.YesNo, "提示")
@@ -79,8 +79,8 @@ Public Class frmDemission
         ElseIf EmployeeDemissionStatus = AddUpdateBrowseEmployee.UpdateEmployee Then
             ' The row is picked by the key held in gDemissionStructure, so the employee number
             ' itself can be edited.
-            sqlSQL = "update Demission set EmployeeNumber='" & IIf(cboEmployeeNumber.Text = "", Space(1), SqlText(cboEmployeeNumber.Text)) & "',pName='" & IIf(cboEmployeeName.Text = "", Space(1), SqlText(cboEmployeeName.Text)) & "',DemissionDate='" & txtDemissionDate.Value.ToShortDateString() & "',DemissionReason='" & IIf(cboDemissionReason.Text = "", Space(1), SqlText(cboDemissionReason.Text)) & "',Other='" & IIf(txtOther.Text = "", Space(1), SqlText(txtOther.Text)) & "' where DemissionKeyIndex=" & gDemissionStructure.iKeyIndex
-            cmdSQL = CreateCommand(sqlSQL)
+            strSQL = "update Demission set EmployeeNumber='" & IIf(cboEmployeeNumber.Text = "", Space(1), SqlText(cboEmployeeNumber.Text)) & "',pName='" & IIf(cboEmployeeName.Text = "", Space(1), SqlText(cboEmployeeName.Text)) & "',DemissionDate='" & txtDemissionDate.Value.ToShortDateString() & "',DemissionReason='" & IIf(cboDemissionReason.Text = "", Space(1), SqlText(cboDemissionReason.Text)) & "',Other='" & IIf(txtOther.Text = "", Space(1), SqlText(txtOther.Text)) & "' where DemissionKeyIndex=" & gDemissionStructure.iKeyIndex
+            cmdSQL = CreateCommand(strSQL)
             If Not ExecuteCommand(cmdSQL) Then Exit Sub
             MsgBox("修改成功!", MsgBoxStyle.Information, "修改")
             Me.Dispose()

@@ -17,7 +17,7 @@ Public Class frmDemissionList
 
 #End Region
 
-    Private Sub frmRewardsPunishmentList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDemissionList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         ' These placeholders match no case in btnQuery_Click, so querying before choosing a field
         ' does nothing.
@@ -27,7 +27,7 @@ Public Class frmDemissionList
         FillDataGridDemission()
     End Sub
 
-    Private Sub frmRewardsPunishmentList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub frmDemissionList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         If (e.KeyCode = Keys.Escape) Then
             Me.Dispose()
             formMain.FillMainDataGrid()
@@ -85,7 +85,7 @@ Public Class frmDemissionList
             gDemissionStructure.strEmployeeNumber = IIf(IsDBNull(dbReader.Item("EmployeeNumber")), Space(1), dbReader.Item("EmployeeNumber"))
             gDemissionStructure.strEmployeeName = IIf(IsDBNull(dbReader.Item("pName")), Space(1), dbReader.Item("pName"))
             gDemissionStructure.strDemissionDate = IIf(IsDBNull(dbReader.Item("DemissionDate")), Space(1), dbReader.Item("DemissionDate"))
-            gDemissionStructure.strDemissionResaon = IIf(IsDBNull(dbReader.Item("DemissionReason")), Space(1), dbReader.Item("DemissionReason"))
+            gDemissionStructure.strDemissionReason = IIf(IsDBNull(dbReader.Item("DemissionReason")), Space(1), dbReader.Item("DemissionReason"))
             gDemissionStructure.strOther = IIf(IsDBNull(dbReader.Item("Other")), Space(1), dbReader.Item("Other"))
         End While
         dbReader.Close()
@@ -170,27 +170,26 @@ Public Class frmDemissionList
         Dim MyColumn As DataColumn
 
         Dim iTotalField As Integer
-        Dim dsEmployee As DataSet
-        'Filted filed
-        Dim strFilterField As String = "("
+        Dim dsDemission As DataSet
+        Dim strKeyIndexList As String = "("
         Dim i As Integer
         ' Builds the key list from the rows shown in the grid, so the export follows the current
         ' filter, e.g. keys 3, 7, 9 give "(3,7,9)".
         For i = 0 To iDemissionCount - 1
-            strFilterField = strFilterField & DataGridDemission.Item(i, 0)
+            strKeyIndexList = strKeyIndexList & DataGridDemission.Item(i, 0)
             If i <> iDemissionCount - 1 Then
-                strFilterField = strFilterField & ","
+                strKeyIndexList = strKeyIndexList & ","
             End If
         Next
-        strFilterField = strFilterField & ")"
+        strKeyIndexList = strKeyIndexList & ")"
         'Query string
-        Dim queryString As String = "SELECT EmployeeNumber,pName,DemissionDate,DemissionReason,Other FROM Demission where DemissionKeyIndex in" & strFilterField
+        Dim queryString As String = "SELECT EmployeeNumber,pName,DemissionDate,DemissionReason,Other FROM Demission where DemissionKeyIndex in" & strKeyIndexList
         Dim row As DataRow
 
         MyAdapter = CreateAdapter(queryString)
-        dsEmployee = New DataSet("dsEmployee")
+        dsDemission = New DataSet("dsEmployee")
 
-        MyAdapter.Fill(dsEmployee)
+        MyAdapter.Fill(dsDemission)
         Dim xlApp As Excel.Application
         Dim xlBook As Excel.Workbook
         Dim xlSheet As Excel.Worksheet
@@ -213,20 +212,20 @@ Public Class frmDemissionList
         iTotalField = iTotalField + 1
         xlApp.Cells(1, iTotalField) = "备注"
         ' Set before the progress form is shown; it is advanced once per exported row.
-        iProgressMax = dsEmployee.Tables("Table").Rows.Count
+        iProgressMax = dsDemission.Tables("Table").Rows.Count
         If formProgress Is Nothing OrElse formProgress.IsDisposed Then
             formProgress = New frmProgress
         End If
         formProgress.Show()
 
-        For Each row In dsEmployee.Tables("Table").Rows
+        For Each row In dsDemission.Tables("Table").Rows
             iRowNum = iRowNum + 1
             ' The column count restarts for each row. After the loop it holds 5, the width used
             ' for the border and font ranges below.
             iTotalField = 0
             ' Values go out in the SELECT column order, which must match the five headers written
             ' above.
-            For Each MyColumn In dsEmployee.Tables("Table").Columns
+            For Each MyColumn In dsDemission.Tables("Table").Columns
                 iTotalField = iTotalField + 1
                 xlApp.Cells(iRowNum, iTotalField) = row.Item(MyColumn.ColumnName)
             Next

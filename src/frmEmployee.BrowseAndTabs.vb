@@ -76,15 +76,15 @@ Partial Public Class frmEmployee
     Private Sub GetDepartment()
         On Error Resume Next
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
         Dim dtr As IDataReader
 
         ' Items are appended without clearing the list, so a second call lists each department
         ' twice. Under On Error Resume Next, a failed query leaves the list partly filled or empty
         ' with no message.
         strSQL = "select * from Department"
-        CN = CreateCommand(strSQL)
-        dtr = CN.ExecuteReader()
+        cmd = CreateCommand(strSQL)
+        dtr = cmd.ExecuteReader()
         While dtr.Read()
             cboDepartment.Items.Add(dtr("DepartmentName"))
         End While
@@ -94,12 +94,12 @@ Partial Public Class frmEmployee
     Private Sub GetPosition()
         On Error Resume Next
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
         Dim dtr As IDataReader
 
         strSQL = "select * from ePosition"
-        CN = CreateCommand(strSQL)
-        dtr = CN.ExecuteReader()
+        cmd = CreateCommand(strSQL)
+        dtr = cmd.ExecuteReader()
         While dtr.Read()
             cboPosition.Items.Add(dtr("PositionName"))
         End While
@@ -109,12 +109,12 @@ Partial Public Class frmEmployee
     Private Sub GetTitle()
         On Error Resume Next
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
         Dim dtr As IDataReader
 
         strSQL = "select * from Title"
-        CN = CreateCommand(strSQL)
-        dtr = CN.ExecuteReader()
+        cmd = CreateCommand(strSQL)
+        dtr = cmd.ExecuteReader()
         While dtr.Read()
             cboTitle.Items.Add(dtr("TitleName"))
         End While
@@ -393,13 +393,13 @@ Partial Public Class frmEmployee
         On Error Resume Next
         Dim dtr As IDataReader
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
 
         ' KeyIndex is concatenated unquoted, so it must be a numeric key value. If no row matches,
         ' the structure keeps whatever the previous read left in it.
         strSQL = "select * from WorkExperience where ExperienceKeyIndex=" & KeyIndex
-        CN = CreateCommand(strSQL)
-        dtr = CN.ExecuteReader()
+        cmd = CreateCommand(strSQL)
+        dtr = cmd.ExecuteReader()
         While dtr.Read()
             gEmployeeExperienceStructure.iKeyIndex = dtr("ExperienceKeyIndex")
             ' NULL columns become a single space rather than an empty string.
@@ -418,11 +418,11 @@ Partial Public Class frmEmployee
         On Error Resume Next
         Dim dtr As IDataReader
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
 
         strSQL = "select * from SocietyRelation where KeyIndex=" & KeyIndex
-        CN = CreateCommand(strSQL)
-        dtr = CN.ExecuteReader()
+        cmd = CreateCommand(strSQL)
+        dtr = cmd.ExecuteReader()
         While dtr.Read()
             gEmployeeSocietyRelationStructure.iKeyIndex = dtr("KeyIndex")
             gEmployeeSocietyRelationStructure.strName = IIf(IsDBNull(dtr("sName")), Space(1), dtr("sName"))
@@ -465,7 +465,7 @@ Partial Public Class frmEmployee
         On Error Resume Next
         Dim i As Integer, bChecked As Boolean
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
         bChecked = False
         ' Same rules as the experience delete loop: the first confirmed row is deleted, then the
         ' loop stops because the grid was refilled.
@@ -475,8 +475,8 @@ Partial Public Class frmEmployee
                 If MsgBox("确定要删除该记录吗?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "提示") = MsgBoxResult.Yes Then
 
                     strSQL = "delete * from SocietyRelation where KeyIndex=" & DataGridSocietyRelation.Item(i, 0)
-                    CN = CreateCommand(strSQL)
-                    If Not ExecuteCommand(CN) Then Exit Sub
+                    cmd = CreateCommand(strSQL)
+                    If Not ExecuteCommand(cmd) Then Exit Sub
 
                     FillSocietyRelationDataGrid()
 
@@ -559,7 +559,7 @@ Partial Public Class frmEmployee
         On Error Resume Next
         Dim i As Integer, bChecked As Boolean
         Dim strSQL As String
-        Dim CN As IDbCommand
+        Dim cmd As IDbCommand
         bChecked = False
         ' Only the first selected row the user confirms is deleted, and answering No moves on to
         ' the next selected row. Exit For is needed because the grid has just been refilled, so
@@ -572,8 +572,8 @@ Partial Public Class frmEmployee
                 If MsgBox("确定要删除该记录吗?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "提示") = MsgBoxResult.Yes Then
 
                     strSQL = "delete * from WorkExperience where ExperienceKeyIndex=" & DataGridExperience.Item(i, 0)
-                    CN = CreateCommand(strSQL)
-                    If Not ExecuteCommand(CN) Then Exit Sub
+                    cmd = CreateCommand(strSQL)
+                    If Not ExecuteCommand(cmd) Then Exit Sub
 
                     FillExperienceDataGrid()
 

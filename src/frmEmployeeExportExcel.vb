@@ -169,9 +169,9 @@ Public Class frmEmployeeExportExcel
         If chkHouseFundNumber.Checked Then j += 1
         If chkHouseFundNumber.Checked Then excelApp.Cells(1, j) = "公积金账号"
 
-        'EE为行号
-        Dim EE As Integer
-        EE = 1
+        'iRow为行号
+        Dim iRow As Integer
+        iRow = 1
         '逐行处理记录 
         iProgressMax = dsEmployee.Tables("Table").Rows.Count
         ' Close on a form shown with Show disposes it, so the next export creates a new progress
@@ -180,18 +180,18 @@ Public Class frmEmployeeExportExcel
             formProgress = New frmProgress
         End If
         formProgress.Show()
-        ' Data starts at row 2 because row 1 holds the headers. EE ends as the last row written.
+        ' Data starts at row 2 because row 1 holds the headers. iRow ends as the last row written.
         For Each dr In dsEmployee.Tables("Table").Rows
-            EE = EE + 1
+            iRow = iRow + 1
             ' j is reset per row and ends equal to the column count, which the formatting below
-            ' relies on. If there are no rows, j keeps its value from the header block and EE
+            ' relies on. If there are no rows, j keeps its value from the header block and iRow
             ' stays 1.
             j = 0
             '逐个字段处理当前行记录 
             For Each dc In dsEmployee.Tables("Table").Columns
                 j = j + 1
                 ' The value is read by column name, but its position comes from the SELECT order.
-                excelApp.Cells(EE, j) = dr(dc.ColumnName)
+                excelApp.Cells(iRow, j) = dr(dc.ColumnName)
             Next
             formProgress.UpdateProgress()
         Next
@@ -203,7 +203,7 @@ Public Class frmEmployeeExportExcel
         ' A1:E4 and only A1:E1 gets the header font.
         With workSheet
             .Range(.Cells(1, 1), .Cells(1, j)).Font.Name = "黑体"
-            .Range(.Cells(1, 1), .Cells(EE, j)).Borders.LineStyle = 1
+            .Range(.Cells(1, 1), .Cells(iRow, j)).Borders.LineStyle = 1
             .Cells.Select()
             .Rows.AutoFit()
             .Columns.AutoFit()

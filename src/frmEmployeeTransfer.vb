@@ -84,14 +84,14 @@ Public Class frmEmployeeTransfer
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error Resume Next
 
-        Dim cmdInsertTransfer As IDbCommand
-        Dim strSqlInsertTransfer As String
+        Dim cmdTransfer As IDbCommand
+        Dim strSqlTransfer As String
 
         ' Any status other than add or update saves nothing.
         If EmployeeTransferStatus = AddUpdateBrowseEmployee.AddEmployee Then '添加员工调动
             ' The date is written with ToShortDateString, so its text form follows the current
             ' culture's short date pattern.
-            strSqlInsertTransfer = "insert into EmployeeTransfer(" & _
+            strSqlTransfer = "insert into EmployeeTransfer(" & _
                     "EmployeeNumber,pName,TransferDate,TransferReason,OriginalDepartment,TransferDepartment,OriginalPosition,TransferPosition,Other" & _
                     ") values(" & _
                     "'" & IIf(Me.cboEmployeeNumber.Text = "", Space(1), Replace(Me.cboEmployeeNumber.Text, "'", "''")) & "','" & _
@@ -104,9 +104,9 @@ Public Class frmEmployeeTransfer
                     IIf(Me.cboTransferPosition.Text = "", Space(1), Replace(Me.cboTransferPosition.Text, "'", "''")) & "','" & _
                     IIf(Me.txtOther.Text = "", Space(1), Replace(Me.txtOther.Text, "'", "''")) & "')"
 
-            cmdInsertTransfer = CreateCommand(strSqlInsertTransfer)
+            cmdTransfer = CreateCommand(strSqlTransfer)
             ' The transfer list is refreshed only after the insert has run.
-            If Not ExecuteCommand(cmdInsertTransfer) Then Exit Sub
+            If Not ExecuteCommand(cmdTransfer) Then Exit Sub
 
             '--- 重新显示所有的员工调动记录 ---
 
@@ -124,7 +124,7 @@ Public Class frmEmployeeTransfer
 
         ElseIf EmployeeTransferStatus = AddUpdateBrowseEmployee.UpdateEmployee Then
             '如果是修改员工调动的话。
-            strSqlInsertTransfer = "update EmployeeTransfer set " & _
+            strSqlTransfer = "update EmployeeTransfer set " & _
                     "EmployeeNumber='" & IIf(Me.cboEmployeeNumber.Text = "", Space(1), Replace(Me.cboEmployeeNumber.Text, "'", "''")) & "'," & _
                     "pName='" & IIf(Me.cboEmployeeName.Text = "", Space(1), Replace(Me.cboEmployeeName.Text, "'", "''")) & "'," & _
                     "TransferDate='" & Me.txtTransferDate.Value.ToShortDateString & "'," & _
@@ -138,8 +138,8 @@ Public Class frmEmployeeTransfer
 
             ' Only the row whose TransferKeyIndex equals the key held in
             ' gEmployeeTransferStructure is changed. Every column is rewritten from the form.
-            cmdInsertTransfer = CreateCommand(strSqlInsertTransfer)
-            If Not ExecuteCommand(cmdInsertTransfer) Then Exit Sub
+            cmdTransfer = CreateCommand(strSqlTransfer)
+            If Not ExecuteCommand(cmdTransfer) Then Exit Sub
 
             '--- 重新显示所有的员工调动记录 ---
             Call formEmployeeTransferList.FillDataGridTransfer()

@@ -52,9 +52,9 @@ Public Class frmJoinYears
             MsgBox("请输入两个以上工龄段！", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly, "提示")
             Exit Sub
         End If
-        Dim icmd As IDbCommand
+        Dim cmd As IDbCommand
         Dim sSqlText As String
-        Dim irst As IDataReader
+        Dim reader As IDataReader
         With ChartJoinYears
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
             .Title.Text = "员工工龄龄比例图"
@@ -70,12 +70,12 @@ Public Class frmJoinYears
                 Else
                     sSqlText = "select * from Employee where Status='在职' and datediff('yyyy',ComeDate,Date())>=" & iParsedJoinYears(i - 1) & " and datediff('yyyy',ComeDate,Date())<" & iParsedJoinYears(i)
                 End If
-                icmd = CreateCommand(sSqlText)
-                irst = OpenReader(icmd)
-                While irst.Read
+                cmd = CreateCommand(sSqlText)
+                reader = OpenReader(cmd)
+                While reader.Read
                     iJoinYearsNumber(i) += 1
                 End While
-                irst.Close()
+                reader.Close()
                 iJoinYearsAllEmployeeCount += iJoinYearsNumber(i)
             Next i
             .ChartData = iJoinYearsNumber

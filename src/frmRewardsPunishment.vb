@@ -41,14 +41,14 @@ Public Class frmRewardsPunishment
             Me.cboEmployeeName.Items.Add(nowEmployeeNumberName(iCount).strEmployeeName)
         Next
     End Sub
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Me.Dispose()
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error Resume Next
 
-        Dim iCommand As IDbCommand
+        Dim cmd As IDbCommand
         Dim SQL As String
 
         If EmployeeRewardsStatus = AddUpdateBrowseEmployee.AddEmployee Then
@@ -62,8 +62,8 @@ Public Class frmRewardsPunishment
                         & IIf(Me.txtReason.Text = "", Space(1), Replace(Me.txtReason.Text, "'", "''")) & "','" _
                         & IIf(Me.txtHow.Text = "", Space(1), Replace(Me.txtHow.Text, "'", "''")) & "','" _
                         & IIf(Me.txtOther.Text = "", Space(1), Replace(Me.txtOther.Text, "'", "''")) & "')"
-            iCommand = CreateCommand(SQL)
-            If Not ExecuteCommand(iCommand) Then Exit Sub
+            cmd = CreateCommand(SQL)
+            If Not ExecuteCommand(cmd) Then Exit Sub
             ' The list is refreshed before the prompt, so the new row is visible while the user
             ' decides.
             formRewardsPunishmentList.FillDataGridRewards()
@@ -88,8 +88,8 @@ Public Class frmRewardsPunishment
                         & IIf(Me.txtOther.Text = "", Space(1), Replace(Me.txtOther.Text, "'", "''")) & "' where RewardsKeyIndex=" _
                         & gRewardsStructure.iKeyIndex
 
-            iCommand = CreateCommand(SQL)
-            If Not ExecuteCommand(iCommand) Then Exit Sub
+            cmd = CreateCommand(SQL)
+            If Not ExecuteCommand(cmd) Then Exit Sub
             formRewardsPunishmentList.FillDataGridRewards()
 
             MsgBox("修改成功!", MsgBoxStyle.Information, "修改奖惩记录")
@@ -103,7 +103,7 @@ Public Class frmRewardsPunishment
         Me.cboEmployeeNumber.Text = Trim(gRewardsStructure.strEmployeeNumber)
         Me.cboEmployeeName.Text = Trim(gRewardsStructure.strEmployeeName)
         Me.txtDate.Value = CDate(Trim(gRewardsStructure.strRewardsDate))
-        Me.txtReason.Text = Trim(gRewardsStructure.strRewardsResaon)
+        Me.txtReason.Text = Trim(gRewardsStructure.strRewardsReason)
         Me.txtHow.Text = Trim(gRewardsStructure.strRewardsHow)
         Me.txtOther.Text = Trim(gRewardsStructure.strOther)
 

@@ -114,7 +114,7 @@ Public Class frmRewardsPunishmentList
             gRewardsStructure.strEmployeeNumber = IIf(IsDBNull(Reader("EmployeeNumber")), Space(1), Reader("EmployeeNumber"))
             gRewardsStructure.strEmployeeName = IIf(IsDBNull(Reader("pName")), Space(1), Reader("pName"))
             gRewardsStructure.strRewardsDate = IIf(IsDBNull(Reader("RewardsDate")), Space(1), Reader("RewardsDate"))
-            gRewardsStructure.strRewardsResaon = IIf(IsDBNull(Reader("WhyRewards")), Space(1), Reader("WhyRewards"))
+            gRewardsStructure.strRewardsReason = IIf(IsDBNull(Reader("WhyRewards")), Space(1), Reader("WhyRewards"))
             gRewardsStructure.strRewardsHow = IIf(IsDBNull(Reader("HowRewards")), Space(1), Reader("HowRewards"))
             gRewardsStructure.strOther = IIf(IsDBNull(Reader("Other")), Space(1), Reader("Other"))
         End While
@@ -181,10 +181,10 @@ Public Class frmRewardsPunishmentList
     End Sub
 
     Private Sub cboQueryField_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboQueryField.SelectedIndexChanged
-        FillQueryFeildValue()
+        FillQueryFieldValue()
     End Sub
 
-    Private Sub FillQueryFeildValue()
+    Private Sub FillQueryFieldValue()
         On Error Resume Next
         Dim iIndex As Integer
         iIndex = 0
@@ -266,7 +266,7 @@ Public Class frmRewardsPunishmentList
         Dim adRewards As IDataAdapter
         Dim dsRewards As DataSet
         Dim dcColumn As DataColumn
-        Dim iCon As Integer
+        Dim iColumn As Integer
         ' Builds the key list from the hidden column, e.g. keys 3, 7 and 9 give "(3,7,9)". With
         ' zero rows it is "()".
         Dim strKeyIndexList As String = "("
@@ -289,32 +289,32 @@ Public Class frmRewardsPunishmentList
         dsRewards = New DataSet("dsEmployee")
         adRewards.Fill(dsRewards)
 
-        Dim iExcelApp As Excel.Application
-        Dim iExcelWorkBook As Excel.Workbook
-        Dim iExcelWorkSheet As Excel.Worksheet
-        iExcelApp = New Excel.Application
+        Dim ExcelApp As Excel.Application
+        Dim ExcelWorkBook As Excel.Workbook
+        Dim ExcelWorkSheet As Excel.Worksheet
+        ExcelApp = New Excel.Application
 
-        iExcelWorkBook = iExcelApp.Workbooks.Add
+        ExcelWorkBook = ExcelApp.Workbooks.Add
 
-        iExcelWorkSheet = iExcelWorkBook.Worksheets("sheet1")
+        ExcelWorkSheet = ExcelWorkBook.Worksheets("sheet1")
 
-        iCon = 0
+        iColumn = 0
         iRow = 0
 
         ' Row 1 holds the headers, so data starts at row 2.
         iRow = iRow + 1
-        iCon = iCon + 1
-        iExcelApp.Cells(1, iCon) = "奖惩日期"
-        iCon = iCon + 1
-        iExcelApp.Cells(1, iCon) = "员工编号"
-        iCon = iCon + 1
-        iExcelApp.Cells(1, iCon) = "员工姓名"
-        iCon = iCon + 1
-        iExcelApp.Cells(1, iCon) = "奖惩事由"
-        iCon = iCon + 1
-        iExcelApp.Cells(1, iCon) = "奖惩方式"
-        iCon = iCon + 1
-        iExcelApp.Cells(1, iCon) = "备注"
+        iColumn = iColumn + 1
+        ExcelApp.Cells(1, iColumn) = "奖惩日期"
+        iColumn = iColumn + 1
+        ExcelApp.Cells(1, iColumn) = "员工编号"
+        iColumn = iColumn + 1
+        ExcelApp.Cells(1, iColumn) = "员工姓名"
+        iColumn = iColumn + 1
+        ExcelApp.Cells(1, iColumn) = "奖惩事由"
+        iColumn = iColumn + 1
+        ExcelApp.Cells(1, iColumn) = "奖惩方式"
+        iColumn = iColumn + 1
+        ExcelApp.Cells(1, iColumn) = "备注"
 
         ' Set to the exported row count; UpdateProgress is called once per row below.
         iProgressMax = dsRewards.Tables("Table").Rows.Count
@@ -324,34 +324,34 @@ Public Class frmRewardsPunishmentList
         End If
         formProgress.Show()
 
-        ' When the loop ends, iRow is the last data row and iCon is 6. With 10 records, the
+        ' When the loop ends, iRow is the last data row and iColumn is 6. With 10 records, the
         ' borders cover A1:F11.
         For Each drRewards In dsRewards.Tables("Table").Rows
             iRow = iRow + 1
-            iCon = 0
+            iColumn = 0
             For Each dcColumn In dsRewards.Tables("Table").Columns
-                iCon = iCon + 1
-                iExcelApp.Cells(iRow, iCon) = drRewards.Item(dcColumn.ColumnName)
+                iColumn = iColumn + 1
+                ExcelApp.Cells(iRow, iColumn) = drRewards.Item(dcColumn.ColumnName)
             Next
             formProgress.UpdateProgress()
         Next
         formProgress.Close()
         If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Exit Sub
         MsgBox("数据已成功导出到Excel文件", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "提示")
-        With iExcelWorkSheet
-            .Range(.Cells(1, 1), .Cells(1, iCon)).Font.Name = "黑体"
-            .Range(.Cells(1, 1), .Cells(iRow, iCon)).Borders.LineStyle = 1
+        With ExcelWorkSheet
+            .Range(.Cells(1, 1), .Cells(1, iColumn)).Font.Name = "黑体"
+            .Range(.Cells(1, 1), .Cells(iRow, iColumn)).Borders.LineStyle = 1
             .Cells.Select()
             .Rows.AutoFit()
             .Columns.AutoFit()
         End With
         ' Excel is shown only after formatting. The workbook stays open for the user.
-        iExcelApp.Visible = True
-        iExcelApp = Nothing
+        ExcelApp.Visible = True
+        ExcelApp = Nothing
     End Sub
 
     Private Sub cboQueryFieldValue_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboQueryFieldValue.MouseDown
-        FillQueryFeildValue()
+        FillQueryFieldValue()
     End Sub
 
     Private Sub btnAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAll.Click

@@ -126,9 +126,8 @@ Public Class frmStatChart
         Dim cmd As IDbCommand
         Dim dr As IDataReader
         Dim strSQLString As String
-        ' This local hides the field iManNumber and holds the four-group total used as the
-        ' percentage base.
-        Dim iManNumber As Integer = 0
+        ' The four-group total, used as the percentage base.
+        Dim iAllEmployee As Integer = 0
         Dim arrRows(4) As Integer
         On Error Resume Next
 
@@ -171,7 +170,7 @@ Public Class frmStatChart
         arrRows(2) = iDivorceNumber
         arrRows(3) = iLostLoverNumber
 
-        iManNumber = iUnMarriedNumber + iMarriedNumber + iDivorceNumber + iLostLoverNumber
+        iAllEmployee = iUnMarriedNumber + iMarriedNumber + iDivorceNumber + iLostLoverNumber
 
         With MSChart
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
@@ -181,22 +180,21 @@ Public Class frmStatChart
             .RowLabel = ""
             .ColumnCount = 4
             .Column = 1
-            .ColumnLabel = "未婚(" & FormatPercent(iUnMarriedNumber / iManNumber) & "): " & iUnMarriedNumber & " 人"
+            .ColumnLabel = "未婚(" & FormatPercent(iUnMarriedNumber / iAllEmployee) & "): " & iUnMarriedNumber & " 人"
             .Column = 2
-            .ColumnLabel = "已婚(" & FormatPercent(iMarriedNumber / iManNumber) & "): " & iMarriedNumber & " 人"
+            .ColumnLabel = "已婚(" & FormatPercent(iMarriedNumber / iAllEmployee) & "): " & iMarriedNumber & " 人"
             .Column = 3
-            .ColumnLabel = "离异(" & FormatPercent(iDivorceNumber / iManNumber) & "): " & iDivorceNumber & " 人"
+            .ColumnLabel = "离异(" & FormatPercent(iDivorceNumber / iAllEmployee) & "): " & iDivorceNumber & " 人"
             .Column = 4
-            .ColumnLabel = "丧偶(" & FormatPercent(iLostLoverNumber / iManNumber) & "): " & iLostLoverNumber & " 人"
+            .ColumnLabel = "丧偶(" & FormatPercent(iLostLoverNumber / iAllEmployee) & "): " & iLostLoverNumber & " 人"
         End With
     End Sub
     Private Sub DrawBachelorPie()
         Dim cmd As IDbCommand
         Dim dr As IDataReader
         Dim strSQLString As String
-        ' This local iManNumber is the sum of all levels and hides the field of the same name. The
-        ' field keeps only the male count used by the sex export.
-        Dim iManNumber As Integer = 0
+        ' The sum of all levels, used as the percentage base.
+        Dim iAllEmployee As Integer = 0
         Dim arrRows(10) As Integer
         On Error Resume Next
 
@@ -294,7 +292,7 @@ Public Class frmStatChart
         arrRows(1) = iSavant
         arrRows(0) = iErudition
 
-        iManNumber = iIlliteracy + iPrimary + iMiddleSchool + iHighSchool + iTechnicalSchool + iMajor + iBachelor + iMaster + iSavant + iErudition
+        iAllEmployee = iIlliteracy + iPrimary + iMiddleSchool + iHighSchool + iTechnicalSchool + iMajor + iBachelor + iMaster + iSavant + iErudition
         With MSChart
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
             .Title.Text = "员工学历分布图"
@@ -305,34 +303,33 @@ Public Class frmStatChart
             ' Column n labels arrRows(n - 1). Here Column 10 is 文盲 because arrRows(9) holds
             ' iIlliteracy.
             .Column = 10
-            .ColumnLabel = "文盲(" & FormatPercent(iIlliteracy / iManNumber) & "): " & iIlliteracy & " 人"
+            .ColumnLabel = "文盲(" & FormatPercent(iIlliteracy / iAllEmployee) & "): " & iIlliteracy & " 人"
             .Column = 9
-            .ColumnLabel = "小学(" & FormatPercent(iPrimary / iManNumber) & "): " & iPrimary & " 人"
+            .ColumnLabel = "小学(" & FormatPercent(iPrimary / iAllEmployee) & "): " & iPrimary & " 人"
             .Column = 8
-            .ColumnLabel = "初中(" & FormatPercent(iMiddleSchool / iManNumber) & "): " & iMiddleSchool & " 人"
+            .ColumnLabel = "初中(" & FormatPercent(iMiddleSchool / iAllEmployee) & "): " & iMiddleSchool & " 人"
             .Column = 7
-            .ColumnLabel = "高中(" & FormatPercent(iHighSchool / iManNumber) & "): " & iHighSchool & " 人"
+            .ColumnLabel = "高中(" & FormatPercent(iHighSchool / iAllEmployee) & "): " & iHighSchool & " 人"
             .Column = 6
-            .ColumnLabel = "中专/技校(" & FormatPercent(iTechnicalSchool / iManNumber) & "): " & iTechnicalSchool & " 人"
+            .ColumnLabel = "中专/技校(" & FormatPercent(iTechnicalSchool / iAllEmployee) & "): " & iTechnicalSchool & " 人"
             .Column = 5
-            .ColumnLabel = "大专(" & FormatPercent(iMajor / iManNumber) & "): " & iMajor & " 人"
+            .ColumnLabel = "大专(" & FormatPercent(iMajor / iAllEmployee) & "): " & iMajor & " 人"
             .Column = 4
-            .ColumnLabel = "本科(" & FormatPercent(iBachelor / iManNumber) & "): " & iBachelor & " 人"
+            .ColumnLabel = "本科(" & FormatPercent(iBachelor / iAllEmployee) & "): " & iBachelor & " 人"
             .Column = 3
-            .ColumnLabel = "硕士(" & FormatPercent(iMaster / iManNumber) & "): " & iMaster & " 人"
+            .ColumnLabel = "硕士(" & FormatPercent(iMaster / iAllEmployee) & "): " & iMaster & " 人"
             .Column = 2
-            .ColumnLabel = "博士(" & FormatPercent(iSavant / iManNumber) & "): " & iSavant & " 人"
+            .ColumnLabel = "博士(" & FormatPercent(iSavant / iAllEmployee) & "): " & iSavant & " 人"
             .Column = 1
-            .ColumnLabel = "博士后(" & FormatPercent(iErudition / iManNumber) & "): " & iErudition & " 人"
+            .ColumnLabel = "博士后(" & FormatPercent(iErudition / iAllEmployee) & "): " & iErudition & " 人"
         End With
     End Sub
     Private Sub DrawPoliticalPie()
         Dim cmd As IDbCommand
         Dim dr As IDataReader
         Dim strSQLString As String
-        ' This local hides the field iManNumber and holds the four-group total used as the
-        ' percentage base.
-        Dim iManNumber As Integer = 0
+        ' The four-group total, used as the percentage base.
+        Dim iAllEmployee As Integer = 0
         Dim arrRows(4) As Integer
         On Error Resume Next
 
@@ -373,7 +370,7 @@ Public Class frmStatChart
         arrRows(2) = iDemocrat
         arrRows(3) = iOther
 
-        iManNumber = iCommunistMember + iLeagueMember + iDemocrat + iOther
+        iAllEmployee = iCommunistMember + iLeagueMember + iDemocrat + iOther
         With MSChart
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
             .Title.Text = "员工政治面貌比例图"
@@ -382,13 +379,13 @@ Public Class frmStatChart
             .RowLabel = ""
             .ColumnCount = 4
             .Column = 1
-            .ColumnLabel = "党员(" & FormatPercent(iCommunistMember / iManNumber) & "): " & iCommunistMember & " 人"
+            .ColumnLabel = "党员(" & FormatPercent(iCommunistMember / iAllEmployee) & "): " & iCommunistMember & " 人"
             .Column = 2
-            .ColumnLabel = "团员(" & FormatPercent(iLeagueMember / iManNumber) & "): " & iLeagueMember & " 人"
+            .ColumnLabel = "团员(" & FormatPercent(iLeagueMember / iAllEmployee) & "): " & iLeagueMember & " 人"
             .Column = 3
-            .ColumnLabel = "民主党派(" & FormatPercent(iDemocrat / iManNumber) & "): " & iDemocrat & " 人"
+            .ColumnLabel = "民主党派(" & FormatPercent(iDemocrat / iAllEmployee) & "): " & iDemocrat & " 人"
             .Column = 4
-            .ColumnLabel = "其他(" & FormatPercent(iOther / iManNumber) & "): " & iOther & " 人"
+            .ColumnLabel = "其他(" & FormatPercent(iOther / iAllEmployee) & "): " & iOther & " 人"
         End With
     End Sub
     Private Sub DrawDepartmentPie()
@@ -396,7 +393,7 @@ Public Class frmStatChart
 
         Dim cmd As IDbCommand
         Dim dr As IDataReader
-        Dim iPurposeLoop As Integer
+        Dim i As Integer
         Dim strSQLString As String
 
         strSQLString = "select * from Department"
@@ -413,26 +410,26 @@ Public Class frmStatChart
         ReDim strDepartmentName(iDepartmentNumber)
         cmd = CreateCommand(strSQLString)
         dr = OpenReader(cmd)
-        iPurposeLoop = 0
+        i = 0
         While (dr.Read())
-            strDepartmentName(iPurposeLoop) = dr("DepartmentName")
-            iPurposeLoop = iPurposeLoop + 1
+            strDepartmentName(i) = dr("DepartmentName")
+            i = i + 1
         End While
         dr.Close()
 
         ReDim iDepartmentManNumber(iDepartmentNumber)
-        For iPurposeLoop = 0 To iDepartmentNumber - 1
+        For i = 0 To iDepartmentNumber - 1
             ' Quotes in the name are doubled to keep the SQL literal intact. Employees whose
             ' Department matches no listed name are counted nowhere, so the total can be less than
             ' all active employees.
-            strSQLString = "select * from Employee where Status='在职' and Department='" & Replace(strDepartmentName(iPurposeLoop), "'", "''") & "'"
+            strSQLString = "select * from Employee where Status='在职' and Department='" & Replace(strDepartmentName(i), "'", "''") & "'"
             cmd = CreateCommand(strSQLString)
             dr = OpenReader(cmd)
             While (dr.Read())
-                iDepartmentManNumber(iPurposeLoop) = iDepartmentManNumber(iPurposeLoop) + 1
+                iDepartmentManNumber(i) = iDepartmentManNumber(i) + 1
             End While
             dr.Close()
-            iAllDepartmentEmployee = iAllDepartmentEmployee + iDepartmentManNumber(iPurposeLoop)
+            iAllDepartmentEmployee = iAllDepartmentEmployee + iDepartmentManNumber(i)
         Next
         With MSChart
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
@@ -445,9 +442,9 @@ Public Class frmStatChart
             ' Column k + 1 shows iDepartmentManNumber(k), so names and counts must keep the same
             ' index.
             .ColumnCount = iDepartmentNumber
-            For iPurposeLoop = 0 To iDepartmentNumber - 1
-                .Column = iPurposeLoop + 1
-                .ColumnLabel = strDepartmentName(iPurposeLoop) & "(" & FormatPercent(iDepartmentManNumber(iPurposeLoop) / iAllDepartmentEmployee) & "): " & iDepartmentManNumber(iPurposeLoop) & " 人"
+            For i = 0 To iDepartmentNumber - 1
+                .Column = i + 1
+                .ColumnLabel = strDepartmentName(i) & "(" & FormatPercent(iDepartmentManNumber(i) / iAllDepartmentEmployee) & "): " & iDepartmentManNumber(i) & " 人"
             Next
         End With
     End Sub
@@ -456,7 +453,7 @@ Public Class frmStatChart
 
         Dim cmd As IDbCommand
         Dim dr As IDataReader
-        Dim iPurposeLoop As Integer
+        Dim i As Integer
         Dim strSQLString As String
 
         strSQLString = "select * from ePosition"
@@ -474,28 +471,28 @@ Public Class frmStatChart
         ReDim strPositionName(iPositionNumber)
         cmd = CreateCommand(strSQLString)
         dr = OpenReader(cmd)
-        iPurposeLoop = 0
+        i = 0
         While (dr.Read())
-            strPositionName(iPurposeLoop) = dr("PositionName")
-            iPurposeLoop = iPurposeLoop + 1
+            strPositionName(i) = dr("PositionName")
+            i = i + 1
         End While
         dr.Close()
-        ' After the read loop, iPurposeLoop equals the number of rows read. "无" lands just after
+        ' After the read loop, i equals the number of rows read. "无" lands just after
         ' the last name only if ePosition still has the row count seen by the first query.
-        strPositionName(iPurposeLoop) = "无"
+        strPositionName(i) = "无"
 
         ReDim iPositionManNumber(iPositionNumber)
-        For iPurposeLoop = 0 To iPositionNumber - 1
+        For i = 0 To iPositionNumber - 1
             ' Only exact matches on a listed name or "无" are counted. Active employees with any
             ' other thePosition value are left out of both the slices and iAllPositionEmployee.
-            strSQLString = "select * from Employee where Status='在职' and thePosition='" & Replace(strPositionName(iPurposeLoop), "'", "''") & "'"
+            strSQLString = "select * from Employee where Status='在职' and thePosition='" & Replace(strPositionName(i), "'", "''") & "'"
             cmd = CreateCommand(strSQLString)
             dr = OpenReader(cmd)
             While (dr.Read())
-                iPositionManNumber(iPurposeLoop) = iPositionManNumber(iPurposeLoop) + 1
+                iPositionManNumber(i) = iPositionManNumber(i) + 1
             End While
             dr.Close()
-            iAllPositionEmployee = iAllPositionEmployee + iPositionManNumber(iPurposeLoop)
+            iAllPositionEmployee = iAllPositionEmployee + iPositionManNumber(i)
         Next
         With MSChart
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
@@ -504,9 +501,9 @@ Public Class frmStatChart
             .ChartData() = iPositionManNumber
             .RowLabel = ""
             .ColumnCount = iPositionNumber
-            For iPurposeLoop = 0 To iPositionNumber - 1
-                .Column = iPurposeLoop + 1
-                .ColumnLabel = strPositionName(iPurposeLoop) & "(" & FormatPercent(iPositionManNumber(iPurposeLoop) / iAllPositionEmployee) & "): " & iPositionManNumber(iPurposeLoop) & " 人"
+            For i = 0 To iPositionNumber - 1
+                .Column = i + 1
+                .ColumnLabel = strPositionName(i) & "(" & FormatPercent(iPositionManNumber(i) / iAllPositionEmployee) & "): " & iPositionManNumber(i) & " 人"
             Next
         End With
     End Sub
@@ -515,7 +512,7 @@ Public Class frmStatChart
 
         Dim cmd As IDbCommand
         Dim dr As IDataReader
-        Dim iPurposeLoop As Integer
+        Dim i As Integer
         Dim strSQLString As String
 
         strSQLString = "select * from Title"
@@ -532,28 +529,28 @@ Public Class frmStatChart
         ReDim strTitleName(iTitleNumber)
         cmd = CreateCommand(strSQLString)
         dr = OpenReader(cmd)
-        iPurposeLoop = 0
+        i = 0
         While (dr.Read())
-            strTitleName(iPurposeLoop) = dr("TitleName")
-            iPurposeLoop = iPurposeLoop + 1
+            strTitleName(i) = dr("TitleName")
+            i = i + 1
         End While
         dr.Close()
         ' "无" lands at the index after the last title only if Title still holds the row count seen
         ' by the first query.
-        strTitleName(iPurposeLoop) = "无"
+        strTitleName(i) = "无"
 
         ReDim iTitleManNumber(iTitleNumber)
-        For iPurposeLoop = 0 To iTitleNumber - 1
+        For i = 0 To iTitleNumber - 1
             ' Only exact matches on a listed title or "无" are counted. Others are left out of both
             ' the slices and iAllTitleEmployee.
-            strSQLString = "select * from Employee where Status='在职' and theTitle='" & Replace(strTitleName(iPurposeLoop), "'", "''") & "'"
+            strSQLString = "select * from Employee where Status='在职' and theTitle='" & Replace(strTitleName(i), "'", "''") & "'"
             cmd = CreateCommand(strSQLString)
             dr = OpenReader(cmd)
             While (dr.Read())
-                iTitleManNumber(iPurposeLoop) = iTitleManNumber(iPurposeLoop) + 1
+                iTitleManNumber(i) = iTitleManNumber(i) + 1
             End While
             dr.Close()
-            iAllTitleEmployee = iAllTitleEmployee + iTitleManNumber(iPurposeLoop)
+            iAllTitleEmployee = iAllTitleEmployee + iTitleManNumber(i)
         Next
         With MSChart
             .Legend.Location.LocationType = MSChart20Lib.VtChLocationType.VtChLocationTypeRight
@@ -562,9 +559,9 @@ Public Class frmStatChart
             .ChartData() = iTitleManNumber
             .RowLabel = ""
             .ColumnCount = iTitleNumber
-            For iPurposeLoop = 0 To iTitleNumber - 1
-                .Column = iPurposeLoop + 1
-                .ColumnLabel = strTitleName(iPurposeLoop) & "(" & FormatPercent(iTitleManNumber(iPurposeLoop) / iAllTitleEmployee) & "): " & iTitleManNumber(iPurposeLoop) & " 人"
+            For i = 0 To iTitleNumber - 1
+                .Column = i + 1
+                .ColumnLabel = strTitleName(i) & "(" & FormatPercent(iTitleManNumber(i) / iAllTitleEmployee) & "): " & iTitleManNumber(i) & " 人"
             Next
         End With
     End Sub

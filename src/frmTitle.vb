@@ -70,16 +70,16 @@ Public Class frmTitle
                 lstTitle.Items.Item(lstTitle.SelectedIndex) = txtTitle.Text
                 If MsgBox("是否自动修改相关员工的职称？", vbYesNo + vbQuestion, "提示") = vbYes Then
                     strCmdSql = "update Employee set theTitle='" & Replace(CStr(lstTitle.Items.Item(lstTitle.SelectedIndex)), "'", "''") & "' where theTitle='" & Replace(strOldTitle, "'", "''") & "'"
-                    Dim icmd2 As IDbCommand
+                    Dim cmd As IDbCommand
                     ' Employee rows change at once, and so does the title in its table, even if the
                     ' window is then closed without its exit button. If the employees keep the old
                     ' name, so does the list.
-                    icmd2 = CreateCommand(strCmdSql)
-                    If ExecuteCommand(icmd2) Then
-                        icmd2 = CreateCommand("update Title set TitleName=? where TitleName=?")
-                        AddParameter(icmd2, txtTitle.Text)
-                        AddParameter(icmd2, strOldTitle)
-                        ExecuteCommand(icmd2)
+                    cmd = CreateCommand(strCmdSql)
+                    If ExecuteCommand(cmd) Then
+                        cmd = CreateCommand("update Title set TitleName=? where TitleName=?")
+                        AddParameter(cmd, txtTitle.Text)
+                        AddParameter(cmd, strOldTitle)
+                        ExecuteCommand(cmd)
                     Else
                         lstTitle.Items.Item(lstTitle.SelectedIndex) = strOldTitle
                     End If
@@ -91,15 +91,15 @@ Public Class frmTitle
     Private Sub GetTitle()
         On Error Resume Next
         Dim strCmdSql As String = "select * from Title"
-        Dim cmd1 As IDbCommand = CreateCommand(strCmdSql)
-        Dim odr1 As IDataReader = cmd1.ExecuteReader()
+        Dim cmd As IDbCommand = CreateCommand(strCmdSql)
+        Dim odr As IDataReader = cmd.ExecuteReader()
         ' A list that could not be read is not saved over the table: the window closes.
         If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.OkOnly, "错误提示") : Me.DialogResult = DialogResult.Cancel : Exit Sub
         lstTitle.Items.Clear()
-        While odr1.Read() = True
-            lstTitle.Items.Add(odr1.Item("TitleName"))
+        While odr.Read() = True
+            lstTitle.Items.Add(odr.Item("TitleName"))
         End While
-        odr1.Close()
+        odr.Close()
     End Sub
 
     Private Function SaveTitle() As Boolean

@@ -70,7 +70,7 @@ Public Class frmTrainingList
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         On Error Resume Next
         Dim strSQL As String
-        Dim icmd As System.Data.IDbCommand
+        Dim cmd As System.Data.IDbCommand
         Dim i As Integer
         Dim bExist As Boolean = False
 
@@ -81,11 +81,11 @@ Public Class frmTrainingList
                     ' The course row is removed first, then its participant rows in Trainee,
                     ' matched through TrainingIndex.
                     strSQL = "delete * from Training where TrainingKeyIndex=" & DataGridTraining(i, 0)
-                    icmd = CreateCommand(strSQL)
-                    If Not ExecuteCommand(icmd) Then Exit Sub
+                    cmd = CreateCommand(strSQL)
+                    If Not ExecuteCommand(cmd) Then Exit Sub
                     strSQL = "delete * from Trainee where TrainingIndex=" & DataGridTraining(i, 0)
-                    icmd = CreateCommand(strSQL)
-                    If Not ExecuteCommand(icmd) Then Exit Sub
+                    cmd = CreateCommand(strSQL)
+                    If Not ExecuteCommand(cmd) Then Exit Sub
                     FillDataGridTraining()
                     MsgBox("培训记录已被删除!", MsgBoxStyle.Exclamation, "删除")
                     ' Refilling renumbers the grid rows, so going on with the old index would read
@@ -125,26 +125,26 @@ Public Class frmTrainingList
     Private Function GetTrainingRecord(ByVal iTrainingKeyIndex) As Object
         On Error Resume Next
         Dim strSQL As String
-        Dim iReader As System.Data.IDataReader
-        Dim icmd As System.Data.IDbCommand
+        Dim reader As System.Data.IDataReader
+        Dim cmd As System.Data.IDbCommand
 
         strSQL = "select * from Training where TrainingKeyIndex=" & iTrainingKeyIndex
-        icmd = CreateCommand(strSQL)
-        iReader = icmd.ExecuteReader()
-        Do While iReader.Read
+        cmd = CreateCommand(strSQL)
+        reader = cmd.ExecuteReader()
+        Do While reader.Read
             ' A null field becomes a single space, so gTrainingStructure never receives DBNull. If
             ' several rows matched, the last one read would win.
-            gTrainingStructure.iKeyIndex = IIf(IsDBNull(iReader.Item("TrainingKeyIndex")), Space(1), iReader.Item("TrainingKeyIndex"))
-            gTrainingStructure.strTrainingName = IIf(IsDBNull(iReader.Item("TrainingName")), Space(1), iReader.Item("TrainingName"))
-            gTrainingStructure.strTrainingProvider = IIf(IsDBNull(iReader.Item("TrainingProvider")), Space(1), iReader.Item("TrainingProvider"))
-            gTrainingStructure.strTrainingContent = IIf(IsDBNull(iReader.Item("TrainingContent")), Space(1), iReader.Item("TrainingContent"))
-            gTrainingStructure.strTrainingMode = IIf(IsDBNull(iReader.Item("TrainingMode")), Space(1), iReader.Item("TrainingMode"))
-            gTrainingStructure.strTrainingStartDate = IIf(IsDBNull(iReader.Item("TrainingStartDate")), Space(1), iReader.Item("TrainingStartDate"))
-            gTrainingStructure.strTrainingStopDate = IIf(IsDBNull(iReader.Item("TrainingStopDate")), Space(1), iReader.Item("TrainingStopDate"))
-            gTrainingStructure.strTrainingFee = IIf(IsDBNull(iReader.Item("TrainingFee")), Space(1), iReader.Item("TrainingFee"))
-            gTrainingStructure.strTrainingOther = IIf(IsDBNull(iReader.Item("TrainingOther")), Space(1), iReader.Item("TrainingOther"))
+            gTrainingStructure.iKeyIndex = IIf(IsDBNull(reader.Item("TrainingKeyIndex")), Space(1), reader.Item("TrainingKeyIndex"))
+            gTrainingStructure.strTrainingName = IIf(IsDBNull(reader.Item("TrainingName")), Space(1), reader.Item("TrainingName"))
+            gTrainingStructure.strTrainingProvider = IIf(IsDBNull(reader.Item("TrainingProvider")), Space(1), reader.Item("TrainingProvider"))
+            gTrainingStructure.strTrainingContent = IIf(IsDBNull(reader.Item("TrainingContent")), Space(1), reader.Item("TrainingContent"))
+            gTrainingStructure.strTrainingMode = IIf(IsDBNull(reader.Item("TrainingMode")), Space(1), reader.Item("TrainingMode"))
+            gTrainingStructure.strTrainingStartDate = IIf(IsDBNull(reader.Item("TrainingStartDate")), Space(1), reader.Item("TrainingStartDate"))
+            gTrainingStructure.strTrainingStopDate = IIf(IsDBNull(reader.Item("TrainingStopDate")), Space(1), reader.Item("TrainingStopDate"))
+            gTrainingStructure.strTrainingFee = IIf(IsDBNull(reader.Item("TrainingFee")), Space(1), reader.Item("TrainingFee"))
+            gTrainingStructure.strTrainingOther = IIf(IsDBNull(reader.Item("TrainingOther")), Space(1), reader.Item("TrainingOther"))
         Loop
-        iReader.Close()
+        reader.Close()
     End Function
 
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
@@ -158,8 +158,8 @@ Public Class frmTrainingList
         Dim d As DataColumn, r As DataRow
         Dim adapter As System.Data.IDataAdapter
         Dim dataset As DataSet
-        Dim icmd As System.Data.IDbCommand
-        Dim iReader As System.Data.IDataReader
+        Dim cmd As System.Data.IDbCommand
+        Dim reader As System.Data.IDataReader
         Dim sql As String
         Dim strTrainee As String
 
@@ -232,17 +232,17 @@ Public Class frmTrainingList
         ' Participants go in column 8, under the "参加培训员工" header. Row 2 is the first row below the
         ' header, and the row advances once per grid row in grid order.
         iColumn = 8
-        Dim cnt1 As Integer
-        For cnt1 = 0 To iTrainingCount - 1
-            strSQL = "select * from Trainee where TrainingIndex=" & CStr(CInt(DataGridTraining(cnt1, 0)))
-            icmd = CreateCommand(strSQL)
-            iReader = icmd.ExecuteReader()
-            Do While iReader.Read
+        Dim iGridRow As Integer
+        For iGridRow = 0 To iTrainingCount - 1
+            strSQL = "select * from Trainee where TrainingIndex=" & CStr(CInt(DataGridTraining(iGridRow, 0)))
+            cmd = CreateCommand(strSQL)
+            reader = cmd.ExecuteReader()
+            Do While reader.Read
                 ' Names are joined with a trailing space each. For example, two trainees give "A B
                 ' ".
-                strTrainee = strTrainee & iReader.Item("EmployeeName") & Space(1)
+                strTrainee = strTrainee & reader.Item("EmployeeName") & Space(1)
             Loop
-            iReader.Close()
+            reader.Close()
             oExcel.Cells(iRow, iColumn) = strTrainee
             iRow = iRow + 1
             ' Cleared so each course lists only its own participants.
@@ -270,15 +270,15 @@ Public Class frmTrainingList
     End Sub
 
     Private Sub cboQueryField_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboQueryField.SelectedIndexChanged
-        FillQueryFeildValue()
+        FillQueryFieldValue()
     End Sub
 
-    Private Sub FillQueryFeildValue()
+    Private Sub FillQueryFieldValue()
         On Error Resume Next
         Dim strSQL As String
-        Dim iReader As System.Data.IDataReader
+        Dim reader As System.Data.IDataReader
         Dim i As Integer = 0
-        Dim icmd As System.Data.IDbCommand
+        Dim cmd As System.Data.IDbCommand
         ' Cleared before each reload so values are not listed twice.
         cboQueryFieldValue.Items.Clear()
         cboQueryFieldValue.Text = ""
@@ -286,48 +286,48 @@ Public Class frmTrainingList
         Select Case cboQueryField.Text
             Case "培训名称"
                 strSQL = "select DISTINCT(TrainingName) from Training"
-                icmd = CreateCommand(strSQL)
-                iReader = icmd.ExecuteReader()
-                Do While iReader.Read
+                cmd = CreateCommand(strSQL)
+                reader = cmd.ExecuteReader()
+                Do While reader.Read
                     ' Null and blank values are skipped, so the list holds only usable filter
                     ' values.
-                    If Not IsDBNull(iReader.Item("TrainingName")) Then
-                        If Trim(iReader.Item("TrainingName")) <> "" Then
-                            cboQueryFieldValue.Items.Add(iReader.Item("TrainingName"))
+                    If Not IsDBNull(reader.Item("TrainingName")) Then
+                        If Trim(reader.Item("TrainingName")) <> "" Then
+                            cboQueryFieldValue.Items.Add(reader.Item("TrainingName"))
                         End If
                     End If
                 Loop
-                iReader.Close()
+                reader.Close()
             Case "培训单位"
                 strSQL = "select DISTINCT(TrainingProvider) from Training"
-                icmd = CreateCommand(strSQL)
-                iReader = icmd.ExecuteReader()
-                Do While iReader.Read
-                    If Not IsDBNull(iReader.Item("TrainingProvider")) Then
-                        If Trim(iReader.Item("TrainingProvider")) <> "" Then
-                            cboQueryFieldValue.Items.Add(iReader.Item("TrainingProvider"))
+                cmd = CreateCommand(strSQL)
+                reader = cmd.ExecuteReader()
+                Do While reader.Read
+                    If Not IsDBNull(reader.Item("TrainingProvider")) Then
+                        If Trim(reader.Item("TrainingProvider")) <> "" Then
+                            cboQueryFieldValue.Items.Add(reader.Item("TrainingProvider"))
                         End If
                     End If
                 Loop
-                iReader.Close()
+                reader.Close()
             Case "培训日期"
                 strSQL = "select DISTINCT(TrainingStartDate) from Training"
-                icmd = CreateCommand(strSQL)
-                iReader = icmd.ExecuteReader()
-                Do While iReader.Read
-                    If Not IsDBNull(iReader.Item("TrainingStartDate")) Then
-                        If Trim(iReader.Item("TrainingStartDate")) <> "" Then
-                            cboQueryFieldValue.Items.Add(iReader.Item("TrainingStartDate"))
+                cmd = CreateCommand(strSQL)
+                reader = cmd.ExecuteReader()
+                Do While reader.Read
+                    If Not IsDBNull(reader.Item("TrainingStartDate")) Then
+                        If Trim(reader.Item("TrainingStartDate")) <> "" Then
+                            cboQueryFieldValue.Items.Add(reader.Item("TrainingStartDate"))
                         End If
                     End If
                 Loop
-                iReader.Close()
+                reader.Close()
         End Select
     End Sub
 
     Private Sub cboQueryFieldValue_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboQueryFieldValue.MouseDown
         ' Reloaded on every mouse-down, so the list reflects the table's current contents.
-        FillQueryFeildValue()
+        FillQueryFieldValue()
     End Sub
 
     Private Sub btnQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuery.Click

@@ -440,7 +440,7 @@ catchError:
         Dim strEmployeeNumber As String
         Dim strEmployeeName As String
         Dim strRewardsDate As String
-        Dim strRewardsResaon As String
+        Dim strRewardsReason As String
         Dim strRewardsHow As String
         Dim strOther As String
     End Structure
@@ -451,7 +451,7 @@ catchError:
         Dim strEmployeeNumber As String
         Dim strEmployeeName As String
         Dim strDemissionDate As String
-        Dim strDemissionResaon As String
+        Dim strDemissionReason As String
         Dim strOther As String
     End Structure
 
