@@ -131,7 +131,7 @@ Partial Public Class frmEmployee
         If currentList.CurrentIndex < currentList.Count Then
             ClearAllInputBox()
             curEmployee.clearAllField(curEmployee)
-            GetEmployee((currentList.iEmployeeKeyIndex(currentList.CurrentIndex)))
+            GetEmployee(currentList.iEmployeeKeyIndex(currentList.CurrentIndex))
             ' FillInputBox has to run before the grid fills. Each Fill*DataGrid reads the employee
             ' number from txtNumber, which ClearAllInputBox has just emptied, and exits early if
             ' it is still blank.
@@ -153,7 +153,7 @@ Partial Public Class frmEmployee
         If currentList.CurrentIndex >= 0 Then
             ClearAllInputBox()
             curEmployee.clearAllField(curEmployee)
-            GetEmployee((currentList.iEmployeeKeyIndex(currentList.CurrentIndex)))
+            GetEmployee(currentList.iEmployeeKeyIndex(currentList.CurrentIndex))
             FillInputBox()
             FillExperienceDataGrid()
             FillSocietyRelationDataGrid()
@@ -170,7 +170,7 @@ Partial Public Class frmEmployee
         ClearAllInputBox()
         curEmployee.clearAllField(curEmployee)
         currentList.CurrentIndex = 0
-        GetEmployee((currentList.iEmployeeKeyIndex(0)))
+        GetEmployee(currentList.iEmployeeKeyIndex(0))
         FillInputBox()
         FillExperienceDataGrid()
         FillSocietyRelationDataGrid()
@@ -186,7 +186,7 @@ Partial Public Class frmEmployee
         ' There is no Count check. On an empty list the index becomes -1, the failing lookup is
         ' passed over by On Error Resume Next, and the remaining steps still run.
         currentList.CurrentIndex = currentList.Count - 1
-        GetEmployee((currentList.iEmployeeKeyIndex(currentList.Count - 1)))
+        GetEmployee(currentList.iEmployeeKeyIndex(currentList.Count - 1))
         FillInputBox()
         FillExperienceDataGrid()
         FillSocietyRelationDataGrid()

@@ -23,7 +23,7 @@ Public Class frmSocialRelation
 		If EmployeeSocietyRelationStatus = AddUpdateBrowseEmployee.AddEmployee Then
 			Sql = "insert into SocietyRelation(EmployeeNumber,sName,Relation,Company,Department,thePosition,Contact,Other) values(@EmployeeNumber,@sName,@Relation,@Company,@Department,@thePosition,@Contact,@Other)"
 			mCommand = CreateCommand(Sql)
-			AddParameter(mCommand, "@EmployeeNumber", CStr(CurrentEmployeeNumber))
+			AddParameter(mCommand, "@EmployeeNumber", CurrentEmployeeNumber)
 			' Parameters are added in the same order as the placeholders in the SQL text, because
 			' providers that bind by position ignore the names.
 			AddRelationParameters(mCommand)

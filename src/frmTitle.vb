@@ -115,7 +115,7 @@ Public Class frmTitle
         cmd.Transaction = trans
         cmd.ExecuteNonQuery()
         For intIndex = 0 To lstTitle.Items.Count - 1
-            strCmdSql = "insert into Title values( '" & CType(intIndex, String) & "','" & Replace(CType(lstTitle.Items.Item(intIndex), String), "'", "''") & "')"
+            strCmdSql = "insert into Title values( '" & intIndex & "','" & Replace(CType(lstTitle.Items.Item(intIndex), String), "'", "''") & "')"
             cmd = CreateCommand(strCmdSql)
             cmd.Transaction = trans
             cmd.ExecuteNonQuery()

@@ -74,7 +74,7 @@ Public Class frmTrainee
         ' like the other fields.
         strSqlCmd = "insert into Trainee(TrainingIndex,EmployeeNumber,EmployeeName,TrainingResult,TrainingFee,Other) " & _
                     "values(" & _
-                    CStr(gTrainingStructure.iKeyIndex) & "," & _
+                    gTrainingStructure.iKeyIndex & "," & _
                     "'" & IIf(cboEmployeeNumber.Text = "", Space(1), Replace(cboEmployeeNumber.Text, "'", "''")) & "'" & "," & _
                     "'" & IIf(cboEmployeeName.Text = "", Space(1), Replace(cboEmployeeName.Text, "'", "''")) & "'" & "," & _
                     "'" & IIf(txtResult.Text = "", Space(1), Replace(txtResult.Text, "'", "''")) & "'" & "," & _

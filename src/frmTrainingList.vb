@@ -166,7 +166,7 @@ Public Class frmTrainingList
         ' Builds an IN list from every grid row's key. For example, keys 3, 7 and 9 give
         ' "(3,7,9)".
         For i = 0 To iTrainingCount - 1
-            strIndex = strIndex & CStr(DataGridTraining(i, 0))
+            strIndex = strIndex & DataGridTraining(i, 0)
             If i <> iTrainingCount - 1 Then
                 strIndex = strIndex & ","
             End If
@@ -234,7 +234,7 @@ Public Class frmTrainingList
         iColumn = 8
         Dim iGridRow As Integer
         For iGridRow = 0 To iTrainingCount - 1
-            strSQL = "select * from Trainee where TrainingIndex=" & CStr(CInt(DataGridTraining(iGridRow, 0)))
+            strSQL = "select * from Trainee where TrainingIndex=" & DataGridTraining(iGridRow, 0)
             cmd = CreateCommand(strSQL)
             reader = cmd.ExecuteReader()
             Do While reader.Read

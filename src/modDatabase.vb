@@ -16,8 +16,7 @@ Module modDatabase
 
     Public Function CreateAdapter(ByVal query As String) As IDbDataAdapter
         On Error Resume Next
-        Dim adpt As New OleDbDataAdapter(query, jetConn)
-        Return adpt
+        Return New OleDbDataAdapter(query, jetConn)
     End Function
 
     Public Sub CreateDataConnection()
